@@ -1,0 +1,42 @@
+Imports System.Threading
+
+Module Thred_Operacao
+    Friend ParaThred As Boolean = False
+    Friend ContinuarThred As Boolean
+    Public Function Para_e_Continuar_thred(legend As String)
+
+        Try
+            While ParaThred = True
+
+
+                If ParaThred = False Then
+                    Exit While
+                End If
+
+                If Application.OpenForms.OfType(Of AguardeTherd).Count() <= 0 Then
+                    Dim KK As New AguardeTherd
+                    KK.ShowDialog()
+                    System.Threading.Thread.Sleep(1000)
+                End If
+
+
+            End While
+
+            AguardeTherd.Dispose()
+            AguardeTherd.Close()
+
+        Catch ex As Exception
+            ParaThred = False
+
+        End Try
+
+
+    End Function
+    ' 8 . inicializadores Ou seja, Não vai esperar o anterior ser finalizado
+    Public Sub TelaEspera()
+        Dim Spool_Impresao As New Thread(AddressOf Para_e_Continuar_thred)
+        Spool_Impresao.IsBackground = True
+        ParaThred = True
+        Spool_Impresao.Start()
+    End Sub
+End Module
