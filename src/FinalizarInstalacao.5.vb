@@ -1,3 +1,4 @@
+Imports Security = System.Security
 Imports System.ComponentModel
 Imports System.Data.SqlClient
 Imports System.DirectoryServices
@@ -567,7 +568,7 @@ Partial Public Class FinalizarInstalacao
                     lbl_legenda_mostrar.Text = "Sevidor Localizado! {{ Sucesso! }}..."
 
                     Refresh()
-                    Definir_config_arq_txt_terminal(txt_nome_do_banco_de_dados.Text + vbNewLine + terminal_Servidor, "Servidor_sql_server")
+                    SALVAR(txt_nome_do_banco_de_dados.Text + vbNewLine + terminal_Servidor, "Servidor_sql_server")
                     Dim msg As New Class1("INSTÂNCIA CONECTADA!. " + vbCrLf + vbCrLf + "Legal! show" + vbCrLf + "Conexão efetuada com sucesso" + vbCrLf + "Terminal conectado com sucesso ao banco de dados!" + vbCrLf + "")
                     msg.ShowMessageBox_sucesso()
                     Application.Exit()

@@ -166,6 +166,16 @@ Partial Public Class FinalizarInstalacao
     <DllImport("advapi32.dll", SetLastError:=True)>
     Friend Shared Function AdjustTokenPrivileges(tokenHandle As IntPtr, disableAllPrivileges As Boolean, ByRef newState As TokenPrivileges, bufferLength As Integer, previousState As IntPtr, length As IntPtr) As Integer
     End Function
+
+    ''' <summary>
+    ''' The Win32 TOKEN_PRIVILEGES with a single entry: the count, the 64-bit LUID and its attributes.
+    ''' </summary>
+    <StructLayout(LayoutKind.Sequential, Pack:=1)>
+    Friend Structure TokenPrivileges
+        Public Count As Integer
+        Public Luid As Long
+        Public Attr As Integer
+    End Structure
 #End Region
 
 End Class

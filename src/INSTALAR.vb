@@ -870,3 +870,7 @@ Public Class INSTALAR
     End Property
 
 End Class
+
+' The XML handling object that INSTALAR keeps as a field; nothing is called on it.
+Public Class Cl_TratamentoXML
+End Class

@@ -46,3 +46,41 @@ Module Padroes_mensagens
     End Function
 
 End Module
+
+' Message helpers of the wizard and of the backup list: they show their text through
+' Padroes_mensagens, which uses the Mensgem dialog.
+Public Class Class1
+    Private ReadOnly texto As String
+
+    Public Sub New(texto As String)
+        Me.texto = texto
+    End Sub
+
+    Public Sub ShowMessageBox_sucesso()
+        _Sucesso(texto, False)
+    End Sub
+
+    Public Sub ShowMessageBox_erro()
+        _Erro(texto, False)
+    End Sub
+
+    Public Sub ShowMessageBox_alerta()
+        _Erro(texto, False)
+    End Sub
+End Class
+
+Public Class Class2
+    Private ReadOnly texto As String
+
+    Public Sub New(texto As String)
+        Me.texto = texto
+    End Sub
+
+    Public Sub ShowMessageBox()
+        _Erro(texto, False)
+    End Sub
+
+    Public Sub ShowMessageBox2()
+        _Erro(texto, False)
+    End Sub
+End Class

@@ -46,7 +46,7 @@ Partial Public Class frmMain
                                 ' Verifique a resposta antes de desserializar
                                 If Not String.IsNullOrEmpty(jsonResponse) AndAlso jsonResponse.Length > 2 Then
                                     Dim ftpData = Newtonsoft.Json.JsonConvert.DeserializeObject(Of List(Of Object))(jsonResponse)
-                                    For Each data In ftpData
+                                    For Each data As Object In ftpData
                                         Dim ftpServer As String = data("ServerName").ToString()
                                         Dim user As String = data("Username").ToString()
                                         Dim pass As String = data("Password").ToString()
@@ -102,7 +102,7 @@ Partial Public Class frmMain
                                 ' Verifique a resposta antes de desserializar
                                 If Not String.IsNullOrEmpty(jsonResponse) AndAlso jsonResponse.Length > 2 Then
                                     Dim ftpData = Newtonsoft.Json.JsonConvert.DeserializeObject(Of List(Of Object))(jsonResponse)
-                                    For Each data In ftpData
+                                    For Each data As Object In ftpData
                                         Dim ftpServer As String = data("ServerName").ToString()
                                         Dim user As String = data("Username").ToString()
                                         Dim pass As String = data("Password").ToString()
@@ -232,7 +232,7 @@ Partial Public Class frmMain
                         ' Verifique a resposta antes de desserializar
                         If Not String.IsNullOrEmpty(jsonResponse) AndAlso jsonResponse.Length > 2 Then
                             Dim ftpData = Newtonsoft.Json.JsonConvert.DeserializeObject(Of List(Of Object))(jsonResponse)
-                            For Each data In ftpData
+                            For Each data As Object In ftpData
                                 Dim ftpServer As String = data("ServerName")
                                 ftpUser = data("Username")
                                 ftpPass = data("Password")
@@ -405,7 +405,7 @@ Partial Public Class frmMain
                     ' Verifique a resposta antes de desserializar
                     If Not String.IsNullOrEmpty(jsonResponse) AndAlso jsonResponse.Length > 2 Then
                         Dim ftpData = Newtonsoft.Json.JsonConvert.DeserializeObject(Of List(Of Object))(jsonResponse)
-                        For Each data In ftpData
+                        For Each data As Object In ftpData
                             Dim ftpServer As String = data("ServerName")
                             ftpUser = data("Username")
                             ftpPass = data("Password")

@@ -51,4 +51,85 @@ Partial Public Class frmMain
         End Try
     End Function
 
+    ''' <summary>
+    ''' Downloads url into destino showing progress on this form; a partial file resumes with a
+    ''' Range request. A whole file goes to INSTALAR, as the "atualizar" download did.
+    ''' </summary>
+    Private Async Function BaixarArquivoComProgresso(url As String, destino As String, barra As ProgressBar) As Task
+        Try
+            Dim arquivoExistenteLength As Long = 0
+            If File.Exists(destino) Then
+                arquivoExistenteLength = New FileInfo(destino).Length
+            End If
+
+            Using client As New HttpClient
+                client.Timeout = TimeSpan.FromMinutes(30)
+                If arquivoExistenteLength > 0 Then
+                    client.DefaultRequestHeaders.Range = New Headers.RangeHeaderValue(arquivoExistenteLength, Nothing)
+                End If
+
+                Using response = Await client.GetAsync(url, HttpCompletionOption.ResponseHeadersRead)
+                    response.EnsureSuccessStatusCode()
+
+                    Dim totalBytes = response.Content.Headers.ContentLength
+                    Dim totalArquivoSize As Long = -1
+                    If Not IsNothing(totalBytes) Then
+                        totalArquivoSize = CType(totalBytes, Long) + arquivoExistenteLength
+                    End If
+                    lbl_tamanho_arquivo.Text = Math.Round((totalArquivoSize / 1024) / 1024, 2) & " MB"
+                    lbl_tamanho_arquivo.Refresh()
+
+                    Using contentStream = Await response.Content.ReadAsStreamAsync,
+                          arquivo As New FileStream(destino, FileMode.Append, FileAccess.Write, FileShare.None)
+                        Dim buffer(8192) As Byte
+                        Dim bytesLidos As Int32
+                        Dim totalBaixado As Long = arquivoExistenteLength
+                        Dim ultimaAtualizacao As DateTime = DateTime.Now
+                        Dim bytesBaixadosUltimoSegundo As Long = 0
+
+                        barra.Minimum = 0
+                        barra.Maximum = 100
+                        Do
+                            bytesLidos = Await contentStream.ReadAsync(buffer, 0, buffer.Length)
+                            If bytesLidos = 0 Then Exit Do
+                            Await arquivo.WriteAsync(buffer, 0, bytesLidos)
+                            totalBaixado += bytesLidos
+                            bytesBaixadosUltimoSegundo += bytesLidos
+
+                            If (DateTime.Now - ultimaAtualizacao).TotalMilliseconds >= 500 Then
+                                Dim velocidadeMbs As Double = (bytesBaixadosUltimoSegundo / 1024 / 1024) / (DateTime.Now - ultimaAtualizacao).TotalSeconds
+                                lbl_velocidade_down.Text = Math.Round(velocidadeMbs, 2) & " MB/s"
+                                lbl_velocidade_down.Refresh()
+                                ultimaAtualizacao = DateTime.Now
+                                bytesBaixadosUltimoSegundo = 0
+                            End If
+
+                            If totalArquivoSize > 0 Then
+                                Dim porcentagem As Integer = Math.Min(CInt((totalBaixado * 100) / totalArquivoSize), 100)
+                                barra.Value = porcentagem
+                                lbl_percentagem.Text = porcentagem & "%"
+                                lbl_percentagem.Refresh()
+                                lbl_tamanho_baixado.Text = Math.Round((totalBaixado / 1024) / 1024, 2) & " MB"
+                                lbl_tamanho_baixado.Refresh()
+                                Application.DoEvents()
+                            End If
+                        Loop
+                    End Using
+                End Using
+            End Using
+
+            If lbl_percentagem.Text = "100%" Then
+                Dim frmInstalar As New Update.INSTALAR
+                frmInstalar.DONWLOAD_AUTOMATICO = True
+                frmInstalar.InstalarServidor = False
+                frmInstalar.Destino_do_arquivo_de_update1 = destino
+                frmInstalar.ShowDialog()
+            Else
+                MessageBox.Show("❌ erro ao efetuar donwload. tente novamentne: ", "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
+        Catch ex As Exception
+            MessageBox.Show("❌ Download interrompido: " & ex.Message & vbCrLf & "O progresso será retomado automaticamente ao reiniciar.", "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Function
+
 End Class
