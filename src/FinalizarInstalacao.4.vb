@@ -67,6 +67,7 @@ ALTER DATABASE [" + nome_do_banco + "] SET MULTI_USER"
         End Try
 
         MsgBox("Banco de dados criado com sucesso!")
+        Return True
     End Function
 
     Public Function Restaurar_com_witmov(txt_nome_do_banco_de_dados As String)

@@ -1,4 +1,5 @@
 Imports System.Data.SqlClient
+Imports System.Net
 Imports System.Net.NetworkInformation
 Imports MetroFramework
 
@@ -120,5 +121,131 @@ Partial Public Class FinalizarInstalacao
             Return False
         End Try
     End Function
+
+    ' The checklist: a check and its fix for each setting this computer needs.
+    Private ReadOnly Configuracoes As (Nome As String, Verificar As Func(Of Boolean), Configurar As Action)() = {
+        ("Regra do firewall para o sistema", Function() Veriicar_se_regra_ja_existe("Allerel_SistemasGESTOR"),
+            Sub() Criar_regra_firewal_para_erp("Allerel_SistemasGESTOR", "Allerel Sistemas GESTOR", "C:\Allerel_Sistemas\Allerel_SistemasGESTOR\Allerel_SistemasGESTOR.exe", NetFwTypeLib.NET_FW_RULE_DIRECTION_.NET_FW_RULE_DIR_IN, NetFwTypeLib.NET_FW_ACTION_.NET_FW_ACTION_ALLOW)),
+        ("Regra do firewall para a porta do sqlserver (1433)", Function() Veriicar_se_regra_ja_existe("SQL Server 1433"),
+            Sub() Criar_regra_para_porta_sql_server("SQL Server 1433", "Porta do sqlserver", 1433)),
+        ("Compartilhar a pasta C:\Allerel_Sistemas", Function() Verificar_se_pasta_esta_compartilhada("C:\Allerel_Sistemas"),
+            Sub() Compartilhar_pasta_rais_do_erp("C:\Allerel_Sistemas"))}
+
+    ''' <summary>
+    ''' Fills DataGridView1 with each setting and its state: "OK" when its check passes.
+    ''' </summary>
+    Sub Verificar_configuracoes()
+        DataGridView1.Rows.Clear()
+        For Each item In Configuracoes
+            Dim ok As Boolean
+            Try
+                ok = item.Verificar()
+            Catch ex As Exception
+                ok = False
+            End Try
+            DataGridView1.Rows.Add(item.Nome, If(ok, "OK", "PENDENTE"), "Configurar")
+        Next
+    End Sub
+
+    Private Sub DataGridView1_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
+        If e.RowIndex < 0 OrElse e.ColumnIndex <> Column8.Index Then Exit Sub
+        Configuracoes(e.RowIndex).Configurar()
+        Verificar_configuracoes()
+    End Sub
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click, Label25.Click
+        Verificar_configuracoes()
+    End Sub
+
+    Private Sub rd_servidor_CheckedChanged(sender As Object, e As EventArgs) Handles rd_servidor.CheckedChanged, rd_terminal.CheckedChanged
+        MetroCheckBox2.Visible = rd_servidor.Checked
+        btn_conectar_servidor.Visible = rd_terminal.Checked
+        Verificar_configuracoes()
+    End Sub
+
+    Private Sub btn_marcar_sqlserver_2022_Click(sender As Object, e As EventArgs) Handles btn_marcar_sqlserver_2022.Click
+        Marcar_versao(btn_marcar_sqlserver_2022, "2022")
+    End Sub
+
+    Private Sub btn_marcar_versao_2025_Click(sender As Object, e As EventArgs) Handles btn_marcar_versao_2025.Click
+        Marcar_versao(btn_marcar_versao_2025, "2025")
+    End Sub
+
+    ''' <summary>
+    ''' Marks one SQL Server version and unmarks the others, as MetroButton14_Click does for 2019; a
+    ''' second click unmarks it.
+    ''' </summary>
+    Private Sub Marcar_versao(botao As MetroFramework.Controls.MetroButton, versao As String)
+        If botao.BackgroundImage Is pic_desmarcado.BackgroundImage Then
+            For Each outro In {btn_marcar_sqlserver_2014, btn_marcar_sqlserver_2019, btn_marcar_sqlserver_2022, btn_marcar_versao_2025}
+                outro.BackgroundImage = pic_desmarcado.BackgroundImage
+            Next
+            botao.BackgroundImage = pictu_marcada_na_opcao.BackgroundImage
+            Funcoes.Versao_do_banco_de_dados = versao
+            MetroTile8.Visible = True
+        Else
+            botao.BackgroundImage = pic_desmarcado.BackgroundImage
+            MetroTile8.Visible = False
+        End If
+    End Sub
+
+    ' "Voltar" on the version panel goes back to the server question.
+    Private Sub MetroTile7_Click(sender As Object, e As EventArgs) Handles MetroTile7.Click
+        MetroPanel2.Width = 0
+        MetroPanel1.Left = 10
+        MetroPanel1.Width = 978
+    End Sub
+
+    ' "Voltar" on the database panel goes back to the version panel.
+    Private Sub MetroTile9_Click(sender As Object, e As EventArgs) Handles MetroTile9.Click
+        MetroPanel3.Width = 0
+        MetroPanel2.Left = 10
+        MetroPanel2.Width = 978
+    End Sub
+
+    ' "Cancelar" goes back to the first panel.
+    Private Sub MetroTile10_Click(sender As Object, e As EventArgs) Handles MetroTile10.Click
+        MetroPanel3.Width = 0
+        MetroPanel5.Width = 978
+    End Sub
+
+    ' Restoring the client's backup offers the two ways of replacing the current database.
+    Private Sub MetroRadioButton1_CheckedChanged(sender As Object, e As EventArgs) Handles MetroRadioButton1.CheckedChanged
+        MetroRadioButton3.Visible = MetroRadioButton1.Checked
+        MetroRadioButton4.Visible = MetroRadioButton1.Checked
+    End Sub
+
+    Private Sub MetroRadioButton3_CheckedChanged(sender As Object, e As EventArgs) Handles MetroRadioButton3.CheckedChanged
+        If MetroRadioButton3.Checked AndAlso Restaurar_com_witmov(txt_nome_do_banco_de_dados.Text) Then Mostrar_concluir()
+    End Sub
+
+    Private Sub MetroRadioButton4_CheckedChanged(sender As Object, e As EventArgs) Handles MetroRadioButton4.CheckedChanged
+        If MetroRadioButton4.Checked AndAlso Restaurar_banco_de_dados_modo_replacy(txt_nome_do_banco_de_dados.Text, "", False, True) Then Mostrar_concluir()
+    End Sub
+
+    Private Sub Mostrar_concluir()
+        btn_concluir_instalacao.Enabled = True
+        btn_concluir_instalacao.Visible = True
+    End Sub
+
+    Private Sub btn_conectar_servidor_Click(sender As Object, e As EventArgs) Handles btn_conectar_servidor.Click
+        Conectar_ao_servidor()
+    End Sub
+
+    ''' <summary>
+    ''' Finishes the server's installation: the configuration file (line 0 the database, line 1 this
+    ''' server) makes the next start of the program an update.
+    ''' </summary>
+    Private Sub btn_concluir_instalacao_Click(sender As Object, e As EventArgs) Handles btn_concluir_instalacao.Click
+        If SALVAR(txt_nome_do_banco_de_dados.Text + vbNewLine + Dns.GetHostName(), "Servidor_sql_server") Then
+            Dim msg As New Class1("Parabens. Instação concluida com sucesso!")
+            msg.ShowMessageBox_sucesso()
+            Me.Close()
+        End If
+    End Sub
+
+    Private Sub btn_fehcar_Click(sender As Object, e As EventArgs) Handles btn_fehcar.Click
+        Me.Close()
+    End Sub
 
 End Class

@@ -1,0 +1,14 @@
+' Stands in for the ERP's programs (Allerel_SistemasGESTOR.exe, UpdateBanco.exe) that the installer starts
+' after an update: it only leaves a trace that it started. It appends one line, its name (the file name it was
+' started as), the local time and its arguments, to the file named by ERP_TRACE (default /tmp/erp-trace.log).
+Module ErpStandin
+    Function Main(args As String()) As Integer
+        ' Mono keeps a Windows path as the program was started with it (C:\...\X.exe): take the name after either separator.
+        Dim name = IO.Path.GetFileNameWithoutExtension(Reflection.Assembly.GetEntryAssembly().Location.Split("/"c, "\"c).Last())
+        Dim trace = Environment.GetEnvironmentVariable("ERP_TRACE")
+        If String.IsNullOrEmpty(trace) Then trace = "/tmp/erp-trace.log"
+        Dim line = name & vbTab & DateTime.Now.ToString("yyyy-MM-ddTHH:mm:ss.fffzzz") & vbTab & String.Join(" ", args)
+        IO.File.AppendAllText(trace, line.TrimEnd() & vbLf)
+        Return 0
+    End Function
+End Module
