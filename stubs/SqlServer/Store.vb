@@ -48,8 +48,8 @@ Public Module Store
         s = Regex.Replace(s, "\bLEN\s*\(", "LENGTH(", IC)
         s = Regex.Replace(s, "\b(GETDATE|SYSDATETIME)\s*\(\s*\)", "datetime('now','localtime')", IC)
         s = Regex.Replace(s, "\b0x([0-9A-Fa-f]*)", "X'$1'")
-        s = Regex.Replace(s, "^\s*INSERT\s+(?!INTO\b)", "INSERT INTO ", IC)
-        s = Regex.Replace(s, "^\s*DELETE\s+(?!FROM\b)", "DELETE FROM ", IC)
+        s = Regex.Replace(s, "^\s*INSERT(?>\s+)(?!INTO\b)", "INSERT INTO ", IC)
+        s = Regex.Replace(s, "^\s*DELETE(?>\s+)(?!FROM\b)", "DELETE FROM ", IC)
         s = Regex.Replace(s, "^\s*TRUNCATE\s+TABLE\b", "DELETE FROM", IC)
         Dim top = Regex.Match(s, "^(\s*SELECT\s+(?:DISTINCT\s+)?)TOP\s*\(?\s*(\d+)\s*\)?", IC)
         If top.Success Then s = top.Groups(1).Value & s.Substring(top.Length) & " LIMIT " & top.Groups(2).Value

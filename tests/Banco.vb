@@ -1,0 +1,78 @@
+Imports System.Data.SqlClient
+
+''' <summary>What the tests read and set in the SQL Server stand-in, as a DBA would with a client.</summary>
+Public Module Banco
+    Public Const PastaDados As String = "C:\Program Files\Microsoft SQL Server\MSSQL15.SQLEXPRESS\MSSQL\DATA\"
+    Public Const SenhaDoSistema As String = "<sa-password>"
+
+    Public Function Consultar(sql As String, Optional bd As String = "master") As DataTable
+        Using cn As New SqlConnection("Data Source=.\SqlExpress;Initial Catalog=" & bd & ";Integrated Security=True;Pooling=False"),
+              adaptador As New SqlDataAdapter(sql, cn)
+            Dim tabela As New DataTable
+            adaptador.Fill(tabela)
+            Return tabela
+        End Using
+    End Function
+
+    Public Sub Executar(sql As String, Optional bd As String = "master")
+        Consultar(sql, bd)
+    End Sub
+
+    Public Function AbreComSa(senha As String) As Boolean
+        Try
+            Using cn As New SqlConnection("Server=.\SQLEXPRESS;Database=master;User Id=sa;Password=" & senha & ";Pooling=False")
+                cn.Open()
+                Return True
+            End Using
+        Catch ex As SqlException
+            Return False
+        End Try
+    End Function
+
+    Public Sub SenhaDoSa(senha As String)
+        Executar("EXEC sp_password NULL, '" & senha & "', 'sa'")
+        ' The client's pool keeps a failed login's error for a while, as on Windows.
+        SqlConnection.ClearAllPools()
+    End Sub
+
+    Public Sub Apagar(ParamArray bancos As String())
+        For Each nome In bancos
+            Try
+                Executar("DROP DATABASE [" & nome & "]")
+            Catch ex As SqlException
+            End Try
+        Next
+    End Sub
+
+    ''' <summary>A backup in the stand-in's plain format, with its logical names and the tables' SQL.</summary>
+    Public Sub EscreverBackup(arquivo As String, logico As String, sql As String)
+        File.WriteAllText(arquivo, "STANDIN-BACKUP 1" & vbLf &
+                          "FILE D " & logico & "|" & PastaDados & logico & ".mdf" & vbLf &
+                          "FILE L " & logico & "_log|" & PastaDados & logico & "_log.ldf" & vbLf &
+                          "SQL" & vbLf & sql)
+    End Sub
+
+    Public Const TabelaConexoes As String =
+        "CREATE TABLE [dbo].[TB_CN]( [ID] [int] NOT NULL, [EMPRESA] [varchar](50) NULL, [CNPJ] [varchar](50) NULL, [SERVIDOR] [varchar](50) NULL, [XML] [varchar](250) NULL, [Nome_banco_de_dados] [varchar](50) NULL ) ON [PRIMARY]" & vbLf
+
+    ''' <summary>The wizard as frmMain opens it: shown, with its step buttons off.</summary>
+    Public Function Assistente() As Update.FinalizarInstalacao
+        Dim f As New Update.FinalizarInstalacao
+        f.Desativar_botoes()
+        f.Show()
+        Return f
+    End Function
+    ''' <summary>Stops the SQL Server stand-in that scripts/stubs.sh started, runs acao, and starts it again.</summary>
+    Public Sub SemServidor(acao As Action)
+        Dim pastas = If(Environment.GetEnvironmentVariable("STANDINS_DIR"), "/var/lib/standins")
+        Dim raiz = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../.."))
+        Process.Start("bash", "-c 'kill $(cat " & pastas & "/sql.pid); while (exec 3<>/dev/tcp/127.0.0.1/1433) 2>/dev/null; do sleep 0.1; done'").WaitForExit()
+        SqlConnection.ClearAllPools()
+        Try
+            acao()
+        Finally
+            Process.Start("bash", "-c 'nohup mono " & raiz & "/stubs/SqlServer/bin/Release/net48/SqlServerStandin.exe >> " & pastas & "/sql.log 2>&1 & echo $! > " & pastas &
+                          "/sql.pid; until (exec 3<>/dev/tcp/127.0.0.1/1433) 2>/dev/null; do sleep 0.1; done'").WaitForExit()
+        End Try
+    End Sub
+End Module
