@@ -524,6 +524,7 @@ Partial Public Class FinalizarInstalacao
                     msg.ShowMessageBox_sucesso()
                     msg.ShowMessageBox_sucesso()
                     Application.Exit()
+                    Exit Function
                 Else
                     Dim msg As New Class1("NAO CONECTADO!. " + vbCrLf + vbCrLf + "falha na conexão" + vbCrLf + "alguns pontos pode ser o motivo" + vbCrLf + "* --------------------------------**" + vbCrLf + "1 - Verifique o Firewal" + vbCrLf + "2 - Verifique o Sql Browser" + vbCrLf + "3 - Configuração do Servidor" + vbCrLf + vbCrLf + "Verifique os pontos acima por favor" + vbCrLf + "")
                     msg.ShowMessageBox_erro()

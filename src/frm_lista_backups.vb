@@ -564,7 +564,7 @@ Public Class frm_lista_backups
             Dim local_backup As String = ""
             Dim nome_banco = nome_do_banco_de_dados
             Dim nome_banco_log = ""
-            Select Case Versao_banco_de_dados
+            Select Case Funcoes.Versao_do_banco_de_dados
                 Case "2022"
                     Versao = "MSSQL16.SQLEXPRESS"
                     local_backup = "N'C:\Program Files\Microsoft SQL Server\MSSQL16.SQLEXPRESS\MSSQL\DATA\Restori.bak'"
@@ -618,7 +618,7 @@ Public Class frm_lista_backups
             Dim local_backup As String = ""
             Dim nome_banco = nome_do_banco_de_dados
             Dim nome_banco_log = ""
-            Select Case Versao_banco_de_dados
+            Select Case Funcoes.Versao_do_banco_de_dados
                 Case "2022"
                     Versao = "MSSQL16.SQLEXPRESS"
                     local_backup = "N'C:\Program Files\Microsoft SQL Server\MSSQL16.SQLEXPRESS\MSSQL\DATA\Restori.bak'"

@@ -7,12 +7,13 @@ Imports System.Threading
 ''' Runs a scenario of the program's forms on its own STA thread, as the program's UI thread, with a
 ''' timer there that answers the modal dialogs the program opens: Mensgem and the MessageBox / MsgBox
 ''' windows are recorded in Textos and answered by Resposta (True: Sim / Yes); any other modal form
-''' is handed to AoMostrar once.
+''' is handed to AoMostrar once; ACadaTique runs at every tick.
 ''' </summary>
 Public Class Dialogos
     Public ReadOnly Textos As New List(Of String)
     Public Resposta As Func(Of String, Boolean) = Function(texto) True
     Public AoMostrar As Action(Of Form) = Sub(f) f.Close()
+    Public ACadaTique As Action = Sub() Return
     Private ReadOnly vistos As New HashSet(Of Form)
 
     ' One UI thread for every scenario, as the program has; Application.Exit posts its quit message to
@@ -65,6 +66,7 @@ Public Class Dialogos
     End Sub
 
     Private Sub Responder(sender As Object, e As EventArgs)
+        ACadaTique()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If TypeOf f Is Update.Mensgem Then
                 Dim m = DirectCast(f, Update.Mensgem)
@@ -75,7 +77,8 @@ Public Class Dialogos
                 Textos.Add(texto)
                 f.DialogResult = If(Resposta(texto), DialogResult.Yes, DialogResult.No)
             ElseIf f.Modal AndAlso vistos.Add(f) Then
-                AoMostrar(f)
+                ' Later, from the form's own loop: a tick does not come again while this one runs.
+                f.BeginInvoke(Sub() AoMostrar(f))
             End If
         Next
     End Sub

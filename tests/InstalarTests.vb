@@ -5,7 +5,7 @@ Public Class InstalarTests
 
     Public Shared ReadOnly Rastro As String = Path.Combine(Path.GetTempPath(), "erp-trace-tests.log")
 
-    Private Shared Function Gz(texto As Byte()) As Byte()
+    Public Shared Function Gz(texto As Byte()) As Byte()
         Using saida As New MemoryStream
             Using z As New GZipStream(saida, CompressionMode.Compress)
                 z.Write(texto, 0, texto.Length)

@@ -54,6 +54,15 @@ Partial Public Class Session
             statements.Clear() : failed = True
             Exit For
         Next
+        ' So is a name longer than 128 characters.
+        For Each st In statements
+            Dim longName = Regex.Match(Mask(st.Text, New List(Of String)), "\[((?:[^\]]|\]\]){129,})\]")
+            If Not longName.Success Then Continue For
+            Reply.Message(True, 103, 15, "The identifier that starts with '" & longName.Groups(1).Value.Substring(0, 128) & "' is too long. Maximum length is 128.", st.Line)
+            Log("[" & Spid & "] error 103")
+            statements.Clear() : failed = True
+            Exit For
+        Next
         For i = 0 To statements.Count - 1
             Dim status = 0, count = -1
             line = statements(i).Line
