@@ -158,6 +158,7 @@ Partial Public Class FinalizarInstalacao
     End Sub
 
     Private Sub rd_servidor_CheckedChanged(sender As Object, e As EventArgs) Handles rd_servidor.CheckedChanged, rd_terminal.CheckedChanged
+        lbl_legenda_mostrar.Visible = False
         MetroCheckBox2.Visible = rd_servidor.Checked
         btn_conectar_servidor.Visible = rd_terminal.Checked
         Verificar_configuracoes()
