@@ -66,7 +66,7 @@ Public Module Banco
     Public Sub SemServidor(acao As Action)
         Dim pastas = If(Environment.GetEnvironmentVariable("STANDINS_DIR"), "/var/lib/standins")
         Dim raiz = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../.."))
-        Process.Start("bash", "-c 'kill $(cat " & pastas & "/sql.pid); while (exec 3<>/dev/tcp/127.0.0.1/1433) 2>/dev/null; do sleep 0.1; done'").WaitForExit()
+        Process.Start("bash", "-c 'pkill -f SqlServerStandin.exe; while (exec 3<>/dev/tcp/127.0.0.1/1433) 2>/dev/null; do sleep 0.1; done'").WaitForExit()
         SqlConnection.ClearAllPools()
         Try
             acao()

@@ -8,7 +8,22 @@ Module ErpStandin
         Dim trace = Environment.GetEnvironmentVariable("ERP_TRACE")
         If String.IsNullOrEmpty(trace) Then trace = "/tmp/erp-trace.log"
         Dim line = name & vbTab & DateTime.Now.ToString("yyyy-MM-ddTHH:mm:ss.fffzzz") & vbTab & String.Join(" ", args)
-        IO.File.AppendAllText(trace, line.TrimEnd() & vbLf)
-        Return 0
+        Dim bytes = Text.Encoding.UTF8.GetBytes(line.TrimEnd() & vbLf)
+        ' The installer starts two of these at once: a lock on the file's first byte keeps their lines whole.
+        For tentativa = 1 To 250
+            Try
+                Using fs As New IO.FileStream(trace, IO.FileMode.OpenOrCreate, IO.FileAccess.Write, IO.FileShare.ReadWrite)
+                    fs.Lock(0, 1)
+                    fs.Seek(0, IO.SeekOrigin.End)
+                    fs.Write(bytes, 0, bytes.Length)
+                    fs.Flush()
+                    fs.Unlock(0, 1)
+                End Using
+                Return 0
+            Catch ex As IO.IOException
+                Threading.Thread.Sleep(20)
+            End Try
+        Next
+        Return 1
     End Function
 End Module
