@@ -31,6 +31,7 @@ Public Class BancoDeDadosTests
                                    Dialogos.Clicar(f.btn_marcar_sqlserver_2019)
                                    f.MetroCheckBox2.Checked = antiga
                                    Dialogos.Clicar(f.MetroTile8)
+                                   Assert.Equal("Senha do sqlserver configurada", f.lbl_legenda.Text)
                                    Assert.True(f.Label7.Enabled)
                                End Using
                            End Sub)
