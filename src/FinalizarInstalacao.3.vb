@@ -233,6 +233,7 @@ Partial Public Class FinalizarInstalacao
         ' Whichever branch ran, the radio button is shown and Label6, Label7 and the finish tile
         ' are hidden until the next step.
         MetroRadioButton1.Visible = True
+        MetroRadioButton1.BringToFront()
         Label6.Visible = False
         Label7.Visible = False
         btn_concluir_instalacao.Visible = False

@@ -653,7 +653,7 @@ Partial Public Class FinalizarInstalacao
     ''''''''''''''''''''''''''''''''''''''''''''''''''
     Private Sub MetroTile6_Click(sender As Object, e As EventArgs) Handles MetroTile6.Click
         MetroPanel1.Width = 0 'esconde o paniel da instalação do sqlserver
-        MetroPanel5.Width = 978 'aumeta o largura do panel 5 para exibir a tela do servidor
+        MetroPanel5.Width = largura_do_painel5 'aumeta o largura do panel 5 para exibir a tela do servidor
 
     End Sub
 
@@ -684,6 +684,8 @@ Partial Public Class FinalizarInstalacao
 
         Label7.Enabled = True
         Label6.Enabled = False
+        Label7.Visible = True
+        Label6.Visible = True
         MetroPanel3.Left = 10 'desloca o panel3 para a esquerda
         MetroPanel2.Width = 0 'esconde o paniel 2
         MetroPanel3.Width = 978 'aumeta o largura do panel 3 para exibir a tela do servidor

@@ -164,6 +164,13 @@ Partial Public Class FinalizarInstalacao
         Verificar_configuracoes()
     End Sub
 
+    ' A click on a field's placeholder hides it and puts the focus in the field beneath it.
+    Private Sub Label21_Click(sender As Object, e As EventArgs) Handles Label21.Click, Label22.Click, Label23.Click
+        Dim campos As New Dictionary(Of Label, TextBox) From {{Label21, txt_nome_fantasia}, {Label22, tx_cnpj_do_cliente}, {Label23, txt_nome_do_banco_de_dados}}
+        sender.Visible = False
+        campos(sender).Focus()
+    End Sub
+
     Private Sub btn_marcar_sqlserver_2022_Click(sender As Object, e As EventArgs) Handles btn_marcar_sqlserver_2022.Click
         Marcar_versao(btn_marcar_sqlserver_2022, "2022")
     End Sub
@@ -190,6 +197,13 @@ Partial Public Class FinalizarInstalacao
         End If
     End Sub
 
+    ' MetroPanel5's width as the form laid it out: "Voltar" and "Cancelar" give it back.
+    Private largura_do_painel5 As Integer
+
+    Private Sub Guardar_largura_do_painel5(sender As Object, e As EventArgs) Handles MyBase.Load
+        largura_do_painel5 = MetroPanel5.Width
+    End Sub
+
     ' "Voltar" on the version panel goes back to the server question.
     Private Sub MetroTile7_Click(sender As Object, e As EventArgs) Handles MetroTile7.Click
         MetroPanel2.Width = 0
@@ -207,13 +221,14 @@ Partial Public Class FinalizarInstalacao
     ' "Cancelar" goes back to the first panel.
     Private Sub MetroTile10_Click(sender As Object, e As EventArgs) Handles MetroTile10.Click
         MetroPanel3.Width = 0
-        MetroPanel5.Width = 978
+        MetroPanel5.Width = largura_do_painel5
     End Sub
 
     ' Restoring the client's backup offers the two ways of replacing the current database.
     Private Sub MetroRadioButton1_CheckedChanged(sender As Object, e As EventArgs) Handles MetroRadioButton1.CheckedChanged
         MetroRadioButton3.Visible = MetroRadioButton1.Checked
         MetroRadioButton4.Visible = MetroRadioButton1.Checked
+        MetroRadioButton3.BringToFront()
     End Sub
 
     Private Sub MetroRadioButton3_CheckedChanged(sender As Object, e As EventArgs) Handles MetroRadioButton3.CheckedChanged

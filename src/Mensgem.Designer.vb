@@ -24,6 +24,9 @@ Partial Class Mensgem
         '
         'Texto
         '
+        Me.Texto.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Texto.Font = New System.Drawing.Font("Segoe UI", 11.0!)
         Me.Texto.Location = New System.Drawing.Point(12, 12)
         Me.Texto.Name = "Texto"
@@ -33,6 +36,7 @@ Partial Class Mensgem
         '
         'ButaoSim
         '
+        Me.ButaoSim.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.ButaoSim.Location = New System.Drawing.Point(282, 172)
         Me.ButaoSim.Name = "ButaoSim"
         Me.ButaoSim.Size = New System.Drawing.Size(100, 34)
@@ -41,6 +45,7 @@ Partial Class Mensgem
         '
         'ButaoNao
         '
+        Me.ButaoNao.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.ButaoNao.Location = New System.Drawing.Point(388, 172)
         Me.ButaoNao.Name = "ButaoNao"
         Me.ButaoNao.Size = New System.Drawing.Size(100, 34)

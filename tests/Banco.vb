@@ -62,6 +62,28 @@ Public Module Banco
         f.Show()
         Return f
     End Function
+
+    ''' <summary>The first panel as a user fills it: SERVIDOR and the three fields.</summary>
+    Public Sub PrimeiroPainel(f As Update.FinalizarInstalacao, banco As String)
+        Dialogos.Clicar(f.rd_servidor)
+        Dialogos.Digitar(f, f.Label21, "Loja")
+        Dialogos.Digitar(f, f.Label22, "12345678000190")
+        Dialogos.Digitar(f, f.Label23, banco)
+    End Sub
+
+    ''' <summary>
+    ''' The server's way from the wizard's start to the database panel: the first panel, "Avançar" (going on
+    ''' with the pending settings), "SIM", "Avançar", SQL Server 2019 (or the old 2014), "Avançar".
+    ''' </summary>
+    Public Function AteOsBancos(Optional banco As String = "12345678000190_loja", Optional versaoAntiga As Boolean = False) As Update.FinalizarInstalacao
+        Dim f = Assistente()
+        PrimeiroPainel(f, banco)
+        If versaoAntiga Then Dialogos.Clicar(f.MetroCheckBox2)
+        For Each passo As Control In {f.MetroTile2, f.MetroButton5, f.MetroTile4, f.btn_marcar_sqlserver_2019, f.MetroTile8}
+            Dialogos.Clicar(passo)
+        Next
+        Return f
+    End Function
     ''' <summary>Stops the SQL Server stand-in that scripts/stubs.sh started, runs acao, and starts it again.</summary>
     Public Sub SemServidor(acao As Action)
         Dim pastas = If(Environment.GetEnvironmentVariable("STANDINS_DIR"), "/var/lib/standins")

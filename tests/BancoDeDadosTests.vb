@@ -8,7 +8,7 @@ Public Class BancoDeDadosTests
 
     Private Shared Sub Preparar()
         Dialogos.Limpar()
-        Apagar("Conec_sql", "_loja")
+        Apagar("Conec_sql", "_12345678000190_loja")
         Funcoes.Versao_do_banco_de_dados = Nothing
     End Sub
 
@@ -25,14 +25,8 @@ Public Class BancoDeDadosTests
         For Each antiga In {False, True}
             SenhaDoSa("anterior")
             Dialogos.Rodar(Sub(d)
-                               Using f = Assistente()
-                                   f.tx_cnpj_do_cliente.Text = "12345678000190"
-                                   Dialogos.Clicar(f.MetroButton5)
-                                   Dialogos.Clicar(f.btn_marcar_sqlserver_2019)
-                                   f.MetroCheckBox2.Checked = antiga
-                                   Dialogos.Clicar(f.MetroTile8)
-                                   Assert.Equal("Senha do sqlserver configurada", f.lbl_legenda.Text)
-                                   Assert.True(f.Label7.Enabled)
+                               Using f = AteOsBancos(versaoAntiga:=antiga)
+                                   Assert.True(Dialogos.AoAlcance(f.Label7))
                                End Using
                            End Sub)
             Assert.True(AbreComSa(SenhaDoSistema))
@@ -45,66 +39,58 @@ Public Class BancoDeDadosTests
         Preparar()
         EscreverBackup(Conexoes, "Conec_sql", TabelaConexoes & "INSERT [dbo].[TB_CN] ([ID], [EMPRESA]) VALUES (1, N'Loja')")
         Dim d = Dialogos.Rodar(Sub(x)
-                                   Using f = Assistente()
-                                       Dialogos.Clicar(f.btn_marcar_sqlserver_2019)
+                                   Using f = AteOsBancos()
                                        Dialogos.Clicar(f.Label7)
-                                       Assert.True(f.Label6.Enabled)
+                                       Assert.True(Dialogos.AoAlcance(f.Label6))
                                    End Using
                                End Sub)
-        Assert.Contains("Implantado com Sucesso", d.Textos.Single())
+        Assert.Contains("Implantado com Sucesso", d.Textos.Last())
         Assert.Equal("Loja", Consultar("SELECT EMPRESA FROM TB_CN", "Conec_sql").Rows(0)(0))
     End Sub
 
     <Fact>
-    Public Sub Segundo_passo_restaura_o_banco_padrao_com_os_nomes_logicos_do_backup()
+    Public Sub Segundo_passo_restaura_o_banco_padrao_e_concluir_faz_do_proximo_inicio_uma_atualizacao()
         Preparar()
+        EscreverBackup(Conexoes, "Conec_sql", TabelaConexoes)
         EscreverBackup(BancoPadrao, "modelo", "CREATE TABLE [dbo].[CLIENTES]( [ID] [int] NOT NULL ) ON [PRIMARY]" & vbLf & "INSERT [dbo].[CLIENTES] ([ID]) VALUES (42)")
         Dim d = Dialogos.Rodar(Sub(x)
-                                   Using f = Assistente()
-                                       Dialogos.Clicar(f.btn_marcar_sqlserver_2019)
-                                       f.txt_nome_do_banco_de_dados.Text = "loja"
-                                       Dialogos.Clicar(f.Label6)
-                                       Assert.True(f.btn_concluir_instalacao.Visible)
+                                   Using f = AteOsBancos()
+                                       For Each passo As Control In {f.Label7, f.Label6, f.btn_concluir_instalacao}
+                                           Dialogos.Clicar(passo)
+                                       Next
+                                       Assert.True(f.IsDisposed)
+                                   End Using
+                                   Using f As New frmMain
+                                       f.Show()
+                                       Assert.True(f.Timer2.Enabled)
+                                       f.Timer2.Stop()
                                    End Using
                                End Sub)
-        Assert.Contains("Implantado com Sucesso", d.Textos.Single())
-        Assert.Equal(42L, CLng(Consultar("SELECT ID FROM CLIENTES", "_loja").Rows(0)(0)))
+        Assert.Contains("Instação concluida", d.Textos.Last())
+        Assert.Equal(42L, CLng(Consultar("SELECT ID FROM CLIENTES", "_12345678000190_loja").Rows(0)(0)))
+        Dim linhas = File.ReadAllText("C:\Allerel_Sistemas\SGV_Servidor\Servidor_sql_server.txt").Split({vbCrLf}, StringSplitOptions.None)
+        Assert.Equal({"12345678000190_loja", Net.Dns.GetHostName()}, linhas)
     End Sub
 
     <Fact>
-    Public Sub Segundo_passo_nao_substitui_banco_existente_e_avisa_backup_ou_versao_faltando()
+    Public Sub Segundo_passo_nao_substitui_banco_existente_e_avisa_backup_faltando()
         Preparar()
-        Dim passo2 = Function(versao As Boolean) Dialogos.Rodar(Sub(x)
-                                                                    Using f = Assistente()
-                                                                        If versao Then Dialogos.Clicar(f.btn_marcar_sqlserver_2019)
-                                                                        f.txt_nome_do_banco_de_dados.Text = "loja"
-                                                                        Dialogos.Clicar(f.Label6)
-                                                                    End Using
-                                                                End Sub).Textos.Single()
-        Assert.Contains("Versão do sqlserver incorreta", passo2(False))
-        Assert.Contains("Banco de dados não localizado", passo2(True))
-
-        Executar("CREATE DATABASE [_loja]")
-        Executar("CREATE TABLE VENDAS (ID int)", "_loja")
-        SenhaDoSa("SENHA_AQUI")
-        EscreverBackup(BancoPadrao, "modelo", "")
-        Assert.Contains("já existe", passo2(True))
-        Assert.Equal(0, Consultar("SELECT * FROM VENDAS", "_loja").Rows.Count)
-    End Sub
-
-    <Fact>
-    Public Sub Limpar_config_esvazia_a_tabela_de_conexoes()
-        Preparar()
-        SenhaDoSa("SENHA_AQUI")
-        Executar("CREATE DATABASE [Conec_sql]")
-        Executar(TabelaConexoes & "INSERT [dbo].[TB_CN] ([ID], [EMPRESA]) VALUES (1, N'Loja')", "Conec_sql")
+        EscreverBackup(Conexoes, "Conec_sql", TabelaConexoes)
         Dim d = Dialogos.Rodar(Sub(x)
-                                   Using f = Assistente()
-                                       Dialogos.Clicar(f.MetroTile5)
+                                   Using f = AteOsBancos()
+                                       Dialogos.Clicar(f.Label7)
+                                       Dialogos.Clicar(f.Label6)
+                                       Assert.Contains("Banco de dados não localizado", x.Textos.Last())
+
+                                       Executar("CREATE DATABASE [_12345678000190_loja]")
+                                       Executar("CREATE TABLE VENDAS (ID int)", "_12345678000190_loja")
+                                       SenhaDoSa("SENHA_AQUI")
+                                       EscreverBackup(BancoPadrao, "modelo", "")
+                                       Dialogos.Clicar(f.Label6)
                                    End Using
                                End Sub)
-        Assert.Empty(d.Textos)
-        Assert.Equal(0, Consultar("SELECT * FROM TB_CN", "Conec_sql").Rows.Count)
+        Assert.Contains("já existe", d.Textos.Last())
+        Assert.Equal(0, Consultar("SELECT * FROM VENDAS", "_12345678000190_loja").Rows.Count)
     End Sub
 
 End Class

@@ -60,12 +60,50 @@ Public Class Dialogos
         Return d
     End Function
 
-    ''' <summary>Raises a control's Click as a user's click does, whatever panel it stands in.</summary>
+    ''' <summary>
+    ''' Whether a user can click the control: it and every parent are visible and enabled, its centre lies
+    ''' inside each parent and on the screen, and no other control lies over it there.
+    ''' </summary>
+    Public Shared Function AoAlcance(controle As Control) As Boolean
+        ' What the screen shows once the window messages of the last step have been handled, as a user sees it.
+        Application.DoEvents()
+        Dim centro = controle.PointToScreen(New Point(controle.Width \ 2, controle.Height \ 2))
+        Dim c = controle
+        Do While c.Parent IsNot Nothing
+            Dim ponto = c.Parent.PointToClient(centro)
+            If Not (c.Visible AndAlso c.Enabled AndAlso c.Parent.ClientRectangle.Contains(ponto) AndAlso
+                    c.Parent.GetChildAtPoint(ponto, GetChildAtPointSkip.Invisible) Is c) Then Return False
+            c = c.Parent
+        Loop
+        Return c.Visible AndAlso c.Enabled AndAlso Screen.FromControl(c).Bounds.Contains(centro)
+    End Function
+
+    ''' <summary>Raises a control's Click as a user's click does; fails when the user could not click it.</summary>
     Public Shared Sub Clicar(controle As Control)
+        Assert.True(AoAlcance(controle), controle.Name & " não está ao alcance do usuário")
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(controle, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>Types into a field as a user does: a click on its placeholder, then the keys go where the focus is.</summary>
+    Public Shared Sub Digitar(f As Form, placeholder As Label, texto As String)
+        Clicar(placeholder)
+        f.ActiveControl.Text = texto
+    End Sub
+
     Private Sub Responder(sender As Object, e As EventArgs)
+        ' A click pumps the window messages, and with them this timer: one tick at a time.
+        If respondendo Then Return
+        respondendo = True
+        Try
+            Responder()
+        Finally
+            respondendo = False
+        End Try
+    End Sub
+
+    Private respondendo As Boolean
+
+    Private Sub Responder()
         ACadaTique()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If TypeOf f Is Update.Mensgem Then

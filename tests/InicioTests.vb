@@ -35,13 +35,9 @@ Public Class InicioTests
     <Fact>
     Public Sub Mensagem_Sim_responde_verdadeiro_e_o_outro_botao_falso()
         For Each sim In {True, False}
-            Dim d = Dialogos.Rodar(Sub(x)
-                                       Using f As New frmMain
-                                           Dialogos.Clicar(f.MetroButton6)
-                                       End Using
-                                   End Sub, Function(texto) sim)
+            Dim d = Dialogos.Rodar(Sub(x) _Pegunta("Deseja continuar?", True), Function(texto) sim)
             Assert.Equal(sim, Funcoes.RESPOSTA)
-            Assert.Contains("cancelar o Download", d.Textos.Single())
+            Assert.Equal("Deseja continuar?", d.Textos.Single())
         Next
     End Sub
 

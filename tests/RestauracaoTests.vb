@@ -24,34 +24,33 @@ Public Class RestauracaoTests
         Return InstalarTests.Gz(File.ReadAllBytes(arquivo))
     End Function
 
-    ''' <summary>"Restaurar dados agora" on the list; it is closed once the restore has told its end.</summary>
+    ''' <summary>"Restaurar dados agora" on the list; once the restore has told its end, "Sucesso! Fechar!" closes it.</summary>
     Private Shared Sub Restaurar(d As Dialogos, lista As frm_lista_backups)
         Dialogos.Clicar(lista.Button1)
         d.ACadaTique = Sub()
                            If d.Textos.Any(Function(t) t.Contains("Restaurado com sucesso") OrElse t.Contains("Erro")) AndAlso
-                              Not Application.OpenForms.OfType(Of Mensgem).Any() AndAlso lista.Visible Then lista.Close()
+                              Not Application.OpenForms.OfType(Of Mensgem).Any() AndAlso lista.Visible Then Dialogos.Clicar(lista.Button3)
                        End Sub
     End Sub
 
     <Fact>
     Public Sub Assistente_restaura_o_backup_do_cliente()
         Dialogos.Limpar()
-        Apagar("_loja")
+        Apagar("Conec_sql", "_12345678000190loja")
+        EscreverBackup("C:\Allerel_Sistemas\Allerel_SistemasGESTOR\@bd_conexoes.bak", "Conec_sql", TabelaConexoes)
         Directory.CreateDirectory(Path.Combine(Dados, "Diretorio_de_backup", Cnpj))
-        Publicar("loja", BackupGz())
+        Publicar("12345678000190loja", BackupGz())
         Dim d = Dialogos.Rodar(Sub(x)
                                    x.AoMostrar = Sub(f) Restaurar(x, DirectCast(f, frm_lista_backups))
-                                   Using f = Assistente()
-                                       Dialogos.Clicar(f.btn_marcar_sqlserver_2019)
-                                       f.tx_cnpj_do_cliente.Text = Cnpj
-                                       f.txt_nome_do_banco_de_dados.Text = "loja"
-                                       f.MetroRadioButton1.Checked = True
+                                   Using f = AteOsBancos()
+                                       Dialogos.Clicar(f.MetroRadioButton1)
+                                       Dialogos.Clicar(f.Label7)
                                        Dialogos.Clicar(f.Label6)
-                                       Assert.True(f.btn_concluir_instalacao.Visible)
+                                       Assert.True(Dialogos.AoAlcance(f.btn_concluir_instalacao))
                                    End Using
                                End Sub)
         Assert.Contains(d.Textos, Function(t) t.Contains("Restaurado com sucesso"))
-        Assert.Equal(7L, CLng(Consultar("SELECT ID FROM CLIENTES", "_loja").Rows(0)(0)))
+        Assert.Equal(7L, CLng(Consultar("SELECT ID FROM CLIENTES", "_12345678000190loja").Rows(0)(0)))
     End Sub
 
     <Fact>
@@ -75,8 +74,8 @@ Public Class RestauracaoTests
     Private Shared Function Conectar(nomeFantasia As String) As Dialogos
         Return Dialogos.Rodar(Sub(x)
                                   Using f = Assistente()
-                                      f.txt_nome_do_banco_de_dados.Text = "loja"
-                                      f.rd_terminal.Checked = True
+                                      Dialogos.Clicar(f.rd_terminal)
+                                      Dialogos.Digitar(f, f.Label23, "loja")
                                       Dialogos.Clicar(f.btn_conectar_servidor)
                                       Assert.Equal(nomeFantasia, f.txt_nome_fantasia.Text)
                                   End Using
