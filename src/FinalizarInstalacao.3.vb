@@ -280,7 +280,7 @@ Partial Public Class FinalizarInstalacao
     Public Function Testar_conexao_sql_server(banco_de_dados As String) As SqlConnection
 
         Try
-            Dim nc As String = "Server=.\SQLEXPRESS;Database=" & banco_de_dados & ";User Id=SA;Password=SENHA_AQUI;"
+            Dim nc As String = "Server=.\SQLEXPRESS;Database=" & banco_de_dados & ";User Id=SA;Password=<sa-password>;"
 
             Testar_conexao_sql_server = New SqlConnection(nc)
         Catch ex As Exception
@@ -448,7 +448,7 @@ RESTORE DATABASE [Conec_sql] FROM  DISK = N'C:\Allerel_Sistemas\Allerel_Sistemas
     Public Function Testar_conexao_sql_server(IpServidor As String, banco_de_dados As String) As SqlConnection
 
         Try
-            Dim nc As String = "Server=" & IpServidor & "\SQLEXPRESS;Database=" & banco_de_dados & ";User Id=SA;Password=SENHA_AQUI;"
+            Dim nc As String = "Server=" & IpServidor & "\SQLEXPRESS;Database=" & banco_de_dados & ";User Id=SA;Password=<sa-password>;"
             Testar_conexao_sql_server = New SqlConnection(nc)
         Catch ex As Exception
             Dim var_msg As Class2 = New Class2("Erro ao tentar conectar(!) " & ex.Message)

@@ -75,22 +75,26 @@ Public Class BancoDeDadosTests
     <Fact>
     Public Sub Segundo_passo_nao_substitui_banco_existente_e_avisa_backup_faltando()
         Preparar()
+        Apagar("_12345678000190_padaria")
         EscreverBackup(Conexoes, "Conec_sql", TabelaConexoes)
+        EscreverBackup(BancoPadrao, "modelo", "")
+        Executar("CREATE DATABASE [_12345678000190_padaria]")
+        Executar("CREATE TABLE PRODUTOS (ID int)" & vbLf & "INSERT INTO PRODUTOS (ID) VALUES (3)", "_12345678000190_padaria")
         Dim d = Dialogos.Rodar(Sub(x)
+                                   Using f = AteOsBancos("12345678000190_padaria")
+                                       Dialogos.Clicar(f.Label7)
+                                       Dialogos.Clicar(f.Label6)
+                                       Assert.Contains("{ _12345678000190_padaria } já existe", x.Textos.Last())
+                                       Assert.True(Dialogos.AoAlcance(f.btn_concluir_instalacao))
+                                   End Using
+                                   File.Delete(BancoPadrao)
                                    Using f = AteOsBancos()
                                        Dialogos.Clicar(f.Label7)
                                        Dialogos.Clicar(f.Label6)
-                                       Assert.Contains("Banco de dados não localizado", x.Textos.Last())
-
-                                       Executar("CREATE DATABASE [_12345678000190_loja]")
-                                       Executar("CREATE TABLE VENDAS (ID int)", "_12345678000190_loja")
-                                       SenhaDoSa("SENHA_AQUI")
-                                       EscreverBackup(BancoPadrao, "modelo", "")
-                                       Dialogos.Clicar(f.Label6)
                                    End Using
                                End Sub)
-        Assert.Contains("já existe", d.Textos.Last())
-        Assert.Equal(0, Consultar("SELECT * FROM VENDAS", "_12345678000190_loja").Rows.Count)
+        Assert.Contains("Banco de dados não localizado", d.Textos.Last())
+        Assert.Equal(3, Consultar("SELECT ID FROM PRODUTOS", "_12345678000190_padaria").Rows(0)(0))
     End Sub
 
 End Class
