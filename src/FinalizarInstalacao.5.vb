@@ -119,7 +119,7 @@ Partial Public Class FinalizarInstalacao
                 Dim dirInfo As New DirectoryInfo(nome_de_compartilhamento)
                 Dim dirSecurity As Security.AccessControl.DirectorySecurity = dirInfo.GetAccessControl()
                 Dim sid As New System.Security.Principal.SecurityIdentifier(Security.Principal.WellKnownSidType.WorldSid, Nothing)
-                Dim rule As New Security.AccessControl.FileSystemAccessRule(sid, Security.AccessControl.FileSystemRights.FullControl, Security.AccessControl.InheritanceFlags.ContainerInherit Or Security.AccessControl.InheritanceFlags.ObjectInherit, Security.AccessControl.PropagationFlags.None, Security.AccessControl.AccessControlType.Allow)
+                Dim rule As New Security.AccessControl.FileSystemAccessRule(sid, Security.AccessControl.FileSystemRights.ReadAndExecute, Security.AccessControl.InheritanceFlags.ContainerInherit Or Security.AccessControl.InheritanceFlags.ObjectInherit, Security.AccessControl.PropagationFlags.None, Security.AccessControl.AccessControlType.Allow)
                 dirSecurity.AddAccessRule(rule)
                 dirInfo.SetAccessControl(dirSecurity)
 
@@ -164,7 +164,7 @@ Partial Public Class FinalizarInstalacao
                 Dim dirInfo As New DirectoryInfo(nome_de_compartilhamento)
                 Dim dirSecurity As Security.AccessControl.DirectorySecurity = dirInfo.GetAccessControl()
                 Dim sid As New System.Security.Principal.SecurityIdentifier(Security.Principal.WellKnownSidType.WorldSid, Nothing)
-                Dim rule As New Security.AccessControl.FileSystemAccessRule(sid, Security.AccessControl.FileSystemRights.FullControl, Security.AccessControl.InheritanceFlags.ContainerInherit Or Security.AccessControl.InheritanceFlags.ObjectInherit, Security.AccessControl.PropagationFlags.None, Security.AccessControl.AccessControlType.Allow)
+                Dim rule As New Security.AccessControl.FileSystemAccessRule(sid, Security.AccessControl.FileSystemRights.ReadAndExecute, Security.AccessControl.InheritanceFlags.ContainerInherit Or Security.AccessControl.InheritanceFlags.ObjectInherit, Security.AccessControl.PropagationFlags.None, Security.AccessControl.AccessControlType.Allow)
                 dirSecurity.AddAccessRule(rule)
                 dirInfo.SetAccessControl(dirSecurity)
 
@@ -259,17 +259,23 @@ Partial Public Class FinalizarInstalacao
 
     Function Alterar_nome_para_servidor() As Boolean
         Dim nome_do_servidor As String = "SERVIDOR"
-        Dim rootDSE As New DirectoryEntry("LDAP://RootDSE")
-        Dim domainName As String = rootDSE.Properties("defaultNamingContext").Value.ToString()
-        Dim domainEntry As New DirectoryEntry("LDAP://" & domainName)
+        Try
+            Dim rootDSE As New DirectoryEntry("LDAP://RootDSE")
+            Dim domainName As String = rootDSE.Properties("defaultNamingContext").Value.ToString()
+            Dim domainEntry As New DirectoryEntry("LDAP://" & domainName)
 
-        Dim computerEntry As DirectoryEntry = GetComputerEntry(domainEntry)
-        If computerEntry IsNot Nothing Then
-            computerEntry.Rename(nome_do_servidor)
-            computerEntry.CommitChanges()
-            Return True
+            Dim computerEntry As DirectoryEntry = GetComputerEntry(domainEntry)
+            If computerEntry IsNot Nothing Then
+                ' Rename takes the relative distinguished name of the computer object.
+                computerEntry.Rename("CN=" & nome_do_servidor)
+                computerEntry.CommitChanges()
+                Return True
 
-        End If
+            End If
+        Catch ex As Exception
+            ' Outside a domain there is no directory to read: the computer keeps its name.
+            Return False
+        End Try
 
 
     End Function
@@ -284,8 +290,11 @@ Partial Public Class FinalizarInstalacao
                 msg.ShowMessageBox_sucesso()
                 Process.Start("C:\Allerel_Sistemas\Allerel_SistemasGESTOR\Update.exe")
                 Me.Dispose()
+                Exit Sub
             Else
                 Dim msg As New Class2("Configure o Terminal antes")
+                msg.ShowMessageBox()
+                Exit Sub
             End If
 
         End If
@@ -368,16 +377,17 @@ Partial Public Class FinalizarInstalacao
                 If VerificarSeEServidor() = False Then ' Configurar servidor
                     If Dns.GetHostName <> "SERVIDOR" Then
                         If Alterar_nome_para_servidor() = True Then
-                            Dim time As Integer = 0
-                            Dim argument As String = "-r -t " & time.ToString()
-                            Dim psi As ProcessStartInfo = New ProcessStartInfo("shutdown", argument)
-                            psi.CreateNoWindow = True
-                            psi.UseShellExecute = False
-                            Dim processo As Process = Process.Start(psi)
-                            processo.WaitForExit()
-
                             Dim Msg As New Class2("ALERTA." + vbCrLf + vbCrLf + "Será necessário reniciar o computador" + vbCrLf + vbCrLf + "")
                             Msg.ShowMessageBox2()
+                            If MessageBox.Show("Deseja reiniciar o computador agora?", "Pergunta", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+                                Dim time As Integer = 0
+                                Dim argument As String = "-r -t " & time.ToString()
+                                Dim psi As ProcessStartInfo = New ProcessStartInfo("shutdown", argument)
+                                psi.CreateNoWindow = True
+                                psi.UseShellExecute = False
+                                Dim processo As Process = Process.Start(psi)
+                                processo.WaitForExit()
+                            End If
                             Exit Sub
 
                         End If
@@ -493,10 +503,12 @@ Partial Public Class FinalizarInstalacao
         Try
             Dim Arquivo_entrada As New StreamReader("C:\Allerel_Sistemas\SGV_Servidor\Servidor_sql_server.txt")
             Dim text As String = Arquivo_entrada.ReadToEnd
+            Arquivo_entrada.Close()
             Dim lines() As String = text.Split(Environment.NewLine)
             Return lines(Linha)
         Catch ex As Exception
-
+            ' A file without that line gives an empty name, which the connection test then tries.
+            Return ""
         End Try
 
     End Function
@@ -621,12 +633,12 @@ Partial Public Class FinalizarInstalacao
         Try
 
             connection.Open()
+            connection.Close()
             Return True
 
         Catch error_exception As Exception
             Dim alert As New Class2("Erro ao conectar com a Instância" + vbCrLf + "Erro: " & error_exception.Message)
             alert.ShowMessageBox()
-            Me.Finalize()
             connection.Close()
 
         End Try

@@ -95,6 +95,7 @@ Public Module Banco
         Finally
             Process.Start("bash", "-c 'nohup mono " & raiz & "/stubs/SqlServer/bin/Release/net48/SqlServerStandin.exe >> " & pastas & "/sql.log 2>&1 & echo $! > " & pastas &
                           "/sql.pid; until (exec 3<>/dev/tcp/127.0.0.1/1433) 2>/dev/null; do sleep 0.1; done'").WaitForExit()
+            SqlConnection.ClearAllPools()
         End Try
     End Sub
 End Module

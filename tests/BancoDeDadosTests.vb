@@ -18,6 +18,14 @@ Public Class BancoDeDadosTests
             Assert.True(f.VerificarSeEServidor())
             SemServidor(Sub() Assert.False(f.VerificarSeEServidor()))
         End Using
+        ' Without a local instance the wizard tries to rename this computer; outside a domain it goes on.
+        SemServidor(Sub() Dialogos.Rodar(Sub(d)
+                                             Using f = Assistente()
+                                                 PrimeiroPainel(f, "12345678000190_loja")
+                                                 Dialogos.Clicar(f.MetroTile2)
+                                                 Assert.True(Dialogos.AoAlcance(f.MetroButton5))
+                                             End Using
+                                         End Sub))
     End Sub
 
     <Fact>

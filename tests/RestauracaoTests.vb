@@ -83,6 +83,21 @@ Public Class RestauracaoTests
     End Function
 
     <Fact>
+    Public Sub Terminal_que_nao_se_conectou_nao_conclui()
+        Dialogos.Limpar()
+        Dim d = Dialogos.Rodar(Sub(x)
+                                   Using f = Assistente()
+                                       Dialogos.Clicar(f.rd_terminal)
+                                       Dialogos.Digitar(f, f.Label22, Cnpj)
+                                       Dialogos.Digitar(f, f.Label23, "loja")
+                                       Dialogos.Clicar(f.MetroTile2)
+                                       Assert.False(f.IsDisposed)
+                                   End Using
+                               End Sub)
+        Assert.Equal("Configure o Terminal antes", d.Textos.Single())
+    End Sub
+
+    <Fact>
     Public Sub Terminal_conecta_ao_servidor_da_tabela_de_conexoes()
         Dialogos.Limpar()
         Apagar("Conec_sql", "_loja")
@@ -99,11 +114,12 @@ Public Class RestauracaoTests
         Apagar("Conec_sql", "_loja")
         Executar("CREATE DATABASE [_loja]")
         SenhaDoSa(SenhaDoSistema)
-        For Each caso In {(Dns.GetHostName(), "INSTÂNCIA CONECTADA"), ("servidor-inexistente.invalid", "NAO CONECTADO")}
+        ' A file without the server's line names no server, which is this computer's instance.
+        For Each caso In {("loja" & vbCrLf & Dns.GetHostName(), "INSTÂNCIA CONECTADA"), ("loja" & vbCrLf & "servidor-inexistente.invalid", "NAO CONECTADO"), ("loja", "INSTÂNCIA CONECTADA")}
             Dialogos.Limpar()
-            File.WriteAllText(Path.Combine(Dados, "downloads", "Servidor_sql_server.txt"), "loja" & vbCrLf & caso.Item1)
+            File.WriteAllText(Path.Combine(Dados, "downloads", "Servidor_sql_server.txt"), caso.Item1)
             Assert.Contains(Conectar("").Textos, Function(t) t.Contains(caso.Item2))
-            Assert.EndsWith(caso.Item1, File.ReadAllText(Configuracao))
+            Assert.Equal(caso.Item1, File.ReadAllText(Configuracao))
         Next
     End Sub
 
