@@ -12,8 +12,8 @@ Partial Public Class FinalizarInstalacao
 
     Public Shared Sub CriarAtalho_ERP(destination As String)
         Dim shell As New WshShell()
-        Dim icoPath As String = Path.Combine(DirectCast(shell.SpecialFolders.Item(CObj(destination)), String), "C:\Allerel_Sistemas\Allerel_SistemasGESTOR\IconeGeral.ico")
-        Dim shortcut As IWshShortcut = CType(CObj(shell).CriarAtalho(icoPath), IWshShortcut)
+        Dim icoPath As String = Path.Combine(DirectCast(shell.SpecialFolders.Item(CObj(destination)), String), "Allerel_SistemasGESTOR.lnk")
+        Dim shortcut As IWshShortcut = CType(shell.CreateShortcut(icoPath), IWshShortcut)
         ' The second argument is rooted, so Path.Combine returns it unchanged and the System
         ' folder has no effect on the target.
         shortcut.TargetPath = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.System), "C:\Allerel_Sistemas\Allerel_SistemasGESTOR\Allerel_SistemasGESTOR.exe")
@@ -29,7 +29,7 @@ Partial Public Class FinalizarInstalacao
     Public Shared Sub CriarAtalho_NFCE(destination As String)
         Dim shell As New WshShell()
         Dim icoPath As String = Path.Combine(DirectCast(shell.SpecialFolders.Item(CObj(destination)), String), "Allerel_SistemasGESTOR_NFCE.lnk")
-        Dim shortcut As IWshShortcut = CType(CObj(shell).CriarAtalho(icoPath), IWshShortcut)
+        Dim shortcut As IWshShortcut = CType(shell.CreateShortcut(icoPath), IWshShortcut)
         shortcut.TargetPath = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.System), "C:\Allerel_Sistemas\Allerel_SistemasGESTOR\Allerel_SistemasGESTOR_NFCE.exe")
         shortcut.WorkingDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
         shortcut.Description = "CUPOM FISCAL"
@@ -41,7 +41,7 @@ Partial Public Class FinalizarInstalacao
     Public Shared Sub CriarAtalho_PDF_NF(destination As String)
         Dim shell As New WshShell()
         Dim icoPath As String = Path.Combine(DirectCast(shell.SpecialFolders.Item(CObj(destination)), String), "Allerel_SistemasGESTOR_DAV.lnk")
-        Dim shortcut As IWshShortcut = CType(CObj(shell).CriarAtalho(icoPath), IWshShortcut)
+        Dim shortcut As IWshShortcut = CType(shell.CreateShortcut(icoPath), IWshShortcut)
         shortcut.TargetPath = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.System), "C:\Allerel_Sistemas\Allerel_SistemasGESTOR\Allerel_SistemasGESTOR_DAV.exe")
         shortcut.WorkingDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
         shortcut.Description = "PDV PRE-VENDAS"
@@ -89,17 +89,17 @@ Partial Public Class FinalizarInstalacao
 
         Try
 
-            Dim cn As SqlConnection
-            cn = Testar_conexao_sql_server("Conec_sql")
-            cn.Open()
+            Using cn As SqlConnection = Testar_conexao_sql_server("Conec_sql")
+                cn.Open()
 
-            Dim cmd As New SqlCommand
-            cmd.CommandText = "DELETE  FROM TB_CN"
-            cmd.CommandType = CommandType.Text
-            cmd.Connection = cn
-            cmd.ExecuteNonQuery()
-            cn.Close()
-            Return (True)
+                Dim cmd As New SqlCommand
+                cmd.CommandText = "DELETE  FROM TB_CN"
+                cmd.CommandType = CommandType.Text
+                cmd.Connection = cn
+                cmd.ExecuteNonQuery()
+                cn.Close()
+                Return (True)
+            End Using
 
         Catch ex As Exception
             MsgBox("Não foi possível Criar o Arquivo de Congiuração. Erro: " & ex.Message)
@@ -141,6 +141,7 @@ Partial Public Class FinalizarInstalacao
                 .WorkingDirectory = "C:\Allerel_Sistemas\Allerel_SistemasGESTOR" '"Caminho da pasta onde a aplicação está locali."
                 .Save()
             End With
+            Return True
 
         Catch ex As Exception
 
@@ -165,6 +166,7 @@ Partial Public Class FinalizarInstalacao
                 .WorkingDirectory = "C:\Allerel_Sistemas\Allerel_SistemasGESTOR" '"Caminho da pasta onde a aplicação está locali."
                 .Save()
             End With
+            Return True
 
         Catch ex As Exception
 
@@ -189,6 +191,7 @@ Partial Public Class FinalizarInstalacao
                 .WorkingDirectory = "C:\Allerel_Sistemas\Allerel_SistemasGESTOR" '"Caminho da pasta onde a aplicação está locali."
                 .Save()
             End With
+            Return True
 
         Catch ex As Exception
 
@@ -319,13 +322,13 @@ Partial Public Class FinalizarInstalacao
                     var_caminho = "MSSQL12.SQLEXPRESS"
                 Case Else
                     err_classe = New Class1("ERRO!" & vbNewLine & "Versão do sqlserver incorreta!" & vbNewLine & vbNewLine)
-                    err_classe.ShowMessageBox_sucesso()
+                    err_classe.ShowMessageBox_erro()
                     Exit Sub
             End Select
 
             If Not System.IO.File.Exists(backupFilePath) Then
                 err_classe = New Class1("ERRO!" & vbNewLine & "Banco de dados não localizado!" & vbNewLine & vbNewLine)
-                err_classe.ShowMessageBox_sucesso()
+                err_classe.ShowMessageBox_erro()
                 Exit Sub
             End If
 
@@ -480,6 +483,7 @@ RESTORE DATABASE [Conec_sql] FROM  DISK = N'C:\Allerel_Sistemas\Allerel_Sistemas
             err_classe = New Class1("O Banco de dados { " & var_stab & " } já existe!")
             err_classe.ShowMessageBox_alerta()
 
+            cn.Close()
             lbl_leganda_comando.Text = "Banco de dados já existe"
             lbl_leganda_comando.Refresh()
             Label6.Enabled = False

@@ -95,6 +95,7 @@ ALTER DATABASE [" + nome_do_banco + "] SET MULTI_USER"
             conexao.Open()
 
             cmd_db_restore.ExecuteNonQuery()
+            conexao.Close()
 
         Catch ex As Exception
 
@@ -119,6 +120,7 @@ ALTER DATABASE [" + nome_do_banco + "] SET MULTI_USER"
             conexaoodbc.Open()
 
             commandoodbc.ExecuteNonQuery()
+            conexaoodbc.Close()
 
         Catch exc As Exception
 
@@ -209,6 +211,7 @@ LOG ON
             Classe_2.ShowMessageBox()
             cns_bd_cnpj.Close()
         End Try
+        cns_bd_cnpj.Close()
 
         ' ANSI_PADDING ON is set before CREATE TABLE, so the varchar columns keep trailing blanks.
         ' TB_CN has no key, so repeated rows are accepted.
@@ -233,6 +236,7 @@ SET ANSI_PADDING OFF"
                 .Connection = Connec_conecta_bd_cnpj
                 .ExecuteNonQuery()
             End With
+            Connec_conecta_bd_cnpj.Close()
 
             Return True
 
@@ -240,7 +244,7 @@ SET ANSI_PADDING OFF"
             Dim Classe_2 = New Class2("Erro ao criar banco de dados para conexão: " + ex.Message)
             Classe_2.ShowMessageBox()
         End Try
-        Return True
+        Return False
     End Function
     ''' <summary>
     ''' Returns True only after the query ran; on an exception it shows the error and falls through
@@ -265,7 +269,9 @@ SET ANSI_PADDING OFF"
     End Function
     Private Function Testar_conexa_conecct() As Boolean
         Try
-            GetConnection_Conect_sql().Open()
+            Using conexao = GetConnection_Conect_sql()
+                conexao.Open()
+            End Using
             Return True
         Catch ex As Exception
 
@@ -323,8 +329,8 @@ SET ANSI_PADDING OFF"
         End If
 
 
+        Dim cn_tb_contas_pag As SqlConnection = (GetConnection_master())
         Try
-            Dim cn_tb_contas_pag As SqlConnection = (GetConnection_master())
             cn_tb_contas_pag.Open()
 
             Dim cmd_verificar_se_existe_bd As New SqlCommand
@@ -339,7 +345,7 @@ SET ANSI_PADDING OFF"
             End With
             cn_tb_contas_pag.Close()
         Catch ex As Exception
-
+            cn_tb_contas_pag.Close()
         End Try
 
 
@@ -374,7 +380,11 @@ LOG ON
 
         Catch ex As Exception
             cns_bd_cnpj.Close()
+            Dim Classe_2 = New Class2("Erro ao criar configuração cloud plataforma: " + ex.Message)
+            Classe_2.ShowMessageBox()
+            Exit Sub
         End Try
+        cns_bd_cnpj.Close()
 
         script_api = "USE [Cloud_platform]
 /****** Object:  Table [dbo].[api]    Script Date: 08/02/2021 06:29:21 ******/
@@ -401,8 +411,11 @@ SET ANSI_PADDING OFF"
                 .Connection = Connec_conecta_bd_cnpj
                 .ExecuteNonQuery()
             End With
+            Connec_conecta_bd_cnpj.Close()
         Catch ex As Exception
-
+            Dim Classe_2 = New Class2("Erro ao criar configuração cloud plataforma: " + ex.Message)
+            Classe_2.ShowMessageBox()
+            Exit Sub
         End Try
 
         Dim V_contador As Integer = 0
@@ -432,6 +445,9 @@ SET ANSI_PADDING OFF"
                 conexao.Close()
             End With
         Catch ex As System.Exception
+            Dim Classe_2 = New Class2("Erro ao criar configuração cloud plataforma: " + ex.Message)
+            Classe_2.ShowMessageBox()
+            Exit Sub
         End Try
 
         Try
@@ -446,9 +462,11 @@ SET ANSI_PADDING OFF"
                 conexao.Close()
             End With
         Catch ex As System.Exception
+            Dim Classe_2 = New Class2("Erro ao criar configuração cloud plataforma: " + ex.Message)
+            Classe_2.ShowMessageBox()
+            Exit Sub
         End Try
-        ' Every step above catches its own errors, so this message is reached whatever their
-        ' outcome.
+        ' A step above that fails shows its error and stops before this message.
         MsgBox("Configuração cloud plataforma criada com sucesso!")
 
         MetroButton12.Visible = True
@@ -674,8 +692,8 @@ SET ANSI_PADDING OFF"
 
     Private Sub MetroButton8_Click(sender As Object, e As EventArgs) Handles btn_marcar_sqlserver_2014.Click
         ' Marking 2014 unmarks 2019 and 2022 and shows MetroTile8. A second click only unmarks
-        ' 2014. An option counts as unmarked only when it has no image.
-        If btn_marcar_sqlserver_2014.BackgroundImage Is Nothing Then
+        ' 2014. An option counts as unmarked when it has no image or the unmarked one.
+        If btn_marcar_sqlserver_2014.BackgroundImage Is Nothing OrElse btn_marcar_sqlserver_2014.BackgroundImage Is pic_desmarcado.BackgroundImage Then
             'marcadas as opções
             btn_marcar_sqlserver_2014.BackgroundImage = pictu_marcada_na_opcao.BackgroundImage
             btn_marcar_sqlserver_2019.BackgroundImage = pic_desmarcado.BackgroundImage

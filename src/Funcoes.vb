@@ -82,7 +82,7 @@ Module Funcoes
     Public Property tempoDecorrido As TimeSpan
     Public Property tempoRestante As TimeSpan
     Public Property _NaoTem_VErsao_do_Sistema As Double
-    Public Property tempoRestanteMedia As Integer
+    Public Property tempoRestanteMedia As Double
 
 
     Public Property _NaoTem_VErsao_do_do_banco As Double
@@ -138,6 +138,7 @@ Module Funcoes
             arquivoDestino = DestingoDonwload
 
             downloading.DownloadFileAsync(uriOrigem, arquivoDestino)
+            Return True
 
         Catch ex As Exception
             MsgBox("Erro ao Baixar Arquivos. Erro: " + ex.Message)
@@ -151,6 +152,7 @@ Module Funcoes
             arquivoDestino = DestingoDonwload
 
             downloading_2.DownloadFileAsync(uriOrigem, arquivoDestino)
+            Return True
 
         Catch ex As Exception
             MsgBox("Erro ao Baixar Arquivos. Erro: " + ex.Message)
@@ -227,9 +229,10 @@ Module Funcoes
             novoProcesso.WindowStyle = ProcessWindowStyle.Hidden
             novoProcesso.WorkingDirectory = Destino + "\"
 
-            Dim realizarTarefa As New Process
-            realizarTarefa.StartInfo = novoProcesso
-            realizarTarefa.Start()
+            Using realizarTarefa As New Process
+                realizarTarefa.StartInfo = novoProcesso
+                realizarTarefa.Start()
+            End Using
 
             Return True
 
@@ -282,9 +285,11 @@ Module Funcoes
             novoProcesso.WindowStyle = ProcessWindowStyle.Hidden
             novoProcesso.WorkingDirectory = pastaTrabalho + "\"
 
-            Dim realizarTarefa As New Process
-            realizarTarefa.StartInfo = novoProcesso
-            realizarTarefa.Start()
+            Using realizarTarefa As New Process
+                realizarTarefa.StartInfo = novoProcesso
+                realizarTarefa.Start()
+            End Using
+            Return True
 
         Catch ex As Exception
             MsgBox("Não foi possivel Atualziar o Sistema. Reinicie o Computador e Reabra o Sistema para que Atualização possa Continuar!. Erro: " + ex.Message)

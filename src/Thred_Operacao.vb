@@ -14,8 +14,9 @@ Module Thred_Operacao
                 End If
 
                 If Application.OpenForms.OfType(Of AguardeTherd).Count() <= 0 Then
-                    Dim KK As New AguardeTherd
-                    KK.ShowDialog()
+                    Using KK As New AguardeTherd
+                        KK.ShowDialog()
+                    End Using
                     System.Threading.Thread.Sleep(1000)
                 End If
 

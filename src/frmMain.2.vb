@@ -325,7 +325,7 @@ Partial Public Class frmMain
         Else
             Try
 
-                Dim arquivo_linha() As String = New StreamReader("C:\Allerel_Sistemas\SGV_Servidor\HostServer.txt").ReadToEnd.Split(Environment.NewLine)
+                Dim arquivo_linha() As String = System.IO.File.ReadAllText("C:\Allerel_Sistemas\SGV_Servidor\HostServer.txt").Split(Environment.NewLine)
                 Linha = Linha.ToString.Trim
                 Linha = Linha.ToString.TrimEnd
                 Linha = Linha.ToString.TrimStart
@@ -369,6 +369,11 @@ Partial Public Class frmMain
 
 
     Sub DownloadTerminou_atualizacao(sender As Object, e As ComponentModel.AsyncCompletedEventArgs)
+        ' A cancelled or failed download leaves a partial or missing file: nothing goes on from it.
+        If e.Cancelled OrElse e.Error IsNot Nothing Then
+            If e.Error IsNot Nothing Then MsgBox("Erro ao Baixar Arquivos. Erro: " + e.Error.Message)
+            Exit Sub
+        End If
 
         If Me.Nova_Instalacao = True Then
 
@@ -400,6 +405,10 @@ Partial Public Class frmMain
     End Sub
 
     Sub DownloadTerminou_instacao(sender As Object, e As ComponentModel.AsyncCompletedEventArgs)
+        If e.Cancelled OrElse e.Error IsNot Nothing Then
+            If e.Error IsNot Nothing Then MsgBox("Erro ao Baixar Arquivos. Erro: " + e.Error.Message)
+            Exit Sub
+        End If
         Dim frmInstalar As New INSTALAR
         frmInstalar.DONWLOAD_AUTOMATICO = True
         frmInstalar.InstalarServidor = True
@@ -418,8 +427,6 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub Button2_Click_2(sender As Object, e As EventArgs) Handles Button2.Click
-        INSTALAR.ShowDialog()
-
         Dim frmInstalar As New INSTALAR
         frmInstalar.InstalarServidor = True
         frmInstalar.ShowDialog()
@@ -482,7 +489,9 @@ Partial Public Class frmMain
     End Function
     Private Function Testar_conexa_conecct() As Boolean
         Try
-            GetConnection_Conect_sql.Open()
+            Using conexao = GetConnection_Conect_sql()
+                conexao.Open()
+            End Using
             Return True
 
         Catch ex As Exception

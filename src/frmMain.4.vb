@@ -99,36 +99,35 @@ Partial Public Class frmMain
         Try
             lbl_legenda_operacao.Text = "Descompactando..."
             lbl_legenda_operacao.Refresh()
-            Dim arquivo As FileStream = New FileStream(arquivoOrigem, FileMode.Open, FileAccess.Read)
+            ' FileMode.Create truncates an existing destination file. leaveOpen is True, so closing
+            ' the GZip stream does not close arquivo: each stream is closed on its own, also when a
+            ' read fails.
+            Using arquivo As FileStream = New FileStream(arquivoOrigem, FileMode.Open, FileAccess.Read),
+                  arquivoDescompactado As FileStream = New FileStream(arquivoDestino, FileMode.Create, FileAccess.Write),
+                  descompactador As GZipStream = New GZipStream(arquivo, CompressionMode.Decompress, True)
 
-            ' FileMode.Create truncates an existing destination file.
-            Dim arquivoDescompactado As FileStream = New FileStream(arquivoDestino, FileMode.Create, FileAccess.Write)
+                ' A VB array bound is the upper index, so this holds 4097 bytes. The reads use only
+                ' the first 4096.
+                Dim buffer As Byte() = New Byte(4096) {}
 
-            ' leaveOpen is True, so closing the GZip stream does not close arquivo, which is why
-            ' it is closed on its own below.
-            Dim descompactador As GZipStream = New GZipStream(arquivo, CompressionMode.Decompress, True)
+                Dim bytesLidos As Integer
+                Do
 
-            ' A VB array bound is the upper index, so this holds 4097 bytes. The reads use only
-            ' the first 4096.
-            Dim buffer As Byte() = New Byte(4096) {}
+                    bytesLidos = descompactador.Read(buffer, 0, 4096)
 
-            Dim bytesLidos As Integer
-            Do
+                    ' Read returns 0 only at the end of the decompressed data.
+                    If bytesLidos = 0 Then
+                        Exit Do
+                    End If
 
-                bytesLidos = descompactador.Read(buffer, 0, 4096)
+                    arquivoDescompactado.Write(buffer, 0, bytesLidos)
 
-                ' Read returns 0 only at the end of the decompressed data.
-                If bytesLidos = 0 Then
-                    Exit Do
-                End If
+                Loop
 
-                arquivoDescompactado.Write(buffer, 0, bytesLidos)
-
-            Loop
-
-            arquivo.Close()
-            descompactador.Close()
-            arquivoDescompactado.Close()
+                arquivo.Close()
+                descompactador.Close()
+                arquivoDescompactado.Close()
+            End Using
             Return True
         Catch ex As Exception
             MsgBox("Não foi possível descompactar o arquivo" & vbCrLf & "Talvez o mesmo esteja corrompido" & vbCrLf & "Erro: " & ex.Message, MsgBoxStyle.MsgBoxRtlReading)
@@ -158,7 +157,7 @@ Partial Public Class frmMain
 
             tempoDecorrido = TimeSpan.FromTicks(DateTime.Now.Ticks - tempoInicio)
 
-            lbl_tempo_decorrido.Text = String.Format("{0:00}:{1:00}:{2:00}", tempoDecorrido.TotalHours, tempoDecorrido.Minutes, tempoDecorrido.Seconds)
+            lbl_tempo_decorrido.Text = String.Format("{0:00}:{1:00}:{2:00}", Math.Floor(tempoDecorrido.TotalHours), tempoDecorrido.Minutes, tempoDecorrido.Seconds)
             'Coloquei para fazer as animações de Fundo
             If pgbarDownload.Value >= 20 And pgbarDownload.Value < 30 Then
                 ' Outside these bands (below 20, 30–39, 50–59, 90 and up) the previous image
@@ -182,7 +181,7 @@ Partial Public Class frmMain
 
                 tempoDecorrido = TimeSpan.FromTicks(DateTime.Now.Ticks - tempoInicio)
 
-                lblTempoDecorrido.Text = "Tempo Decorrido : " & String.Format("{0:00}:{1:00}:{2:00}", tempoDecorrido.TotalHours, tempoDecorrido.Minutes, tempoDecorrido.Seconds)
+                lblTempoDecorrido.Text = "Tempo Decorrido : " & String.Format("{0:00}:{1:00}:{2:00}", Math.Floor(tempoDecorrido.TotalHours), tempoDecorrido.Minutes, tempoDecorrido.Seconds)
 
                 If velocidadeDownload < 1 Then
                     ' Shown when no new bytes arrived since the previous call.
@@ -207,11 +206,11 @@ Partial Public Class frmMain
                 End If
 
                 If velocidadeDownload >= 1 Then
-                    tempoRestanteMedia = CInt(tempoDecorrido.TotalSeconds / BytesAtuais)
+                    tempoRestanteMedia = tempoDecorrido.TotalSeconds / BytesAtuais
 
                     tempoRestante = TimeSpan.FromSeconds(CType((tempoRestanteMedia * (tamanhoDownload - BytesAtuais)), Double))
 
-                    MetroLabel9.Text = String.Format("{0:00}:{1:00}:{2:00}", tempoRestante.TotalHours, tempoRestante.Minutes, tempoRestante.Seconds)
+                    MetroLabel9.Text = String.Format("{0:00}:{1:00}:{2:00}", Math.Floor(tempoRestante.TotalHours), tempoRestante.Minutes, tempoRestante.Seconds)
 
                 End If
 
@@ -257,14 +256,14 @@ Partial Public Class frmMain
 
             tempoDecorrido = TimeSpan.FromTicks(DateTime.Now.Ticks - tempoInicio)
 
-            lbl_tempo_decorrido.Text = String.Format("{0:00}:{1:00}:{2:00}", tempoDecorrido.TotalHours, tempoDecorrido.Minutes, tempoDecorrido.Seconds)
+            lbl_tempo_decorrido.Text = String.Format("{0:00}:{1:00}:{2:00}", Math.Floor(tempoDecorrido.TotalHours), tempoDecorrido.Minutes, tempoDecorrido.Seconds)
 
             Try
                 velocidadeDownload = BytesAtuais - BytesAnteriores
 
                 tempoDecorrido = TimeSpan.FromTicks(DateTime.Now.Ticks - tempoInicio)
 
-                lblTempoDecorrido.Text = "Tempo Decorrido : " & String.Format("{0:00}:{1:00}:{2:00}", tempoDecorrido.TotalHours, tempoDecorrido.Minutes, tempoDecorrido.Seconds)
+                lblTempoDecorrido.Text = "Tempo Decorrido : " & String.Format("{0:00}:{1:00}:{2:00}", Math.Floor(tempoDecorrido.TotalHours), tempoDecorrido.Minutes, tempoDecorrido.Seconds)
 
                 If velocidadeDownload < 1 Then
                     lbl_velocidade.Text = "Velocidade : < 1 KB/s"
@@ -284,11 +283,11 @@ Partial Public Class frmMain
                 End If
 
                 If velocidadeDownload >= 1 Then
-                    tempoRestanteMedia = CInt(tempoDecorrido.TotalSeconds / BytesAtuais)
+                    tempoRestanteMedia = tempoDecorrido.TotalSeconds / BytesAtuais
 
                     tempoRestante = TimeSpan.FromSeconds(CType((tempoRestanteMedia * (tamanhoDownload - BytesAtuais)), Double))
 
-                    MetroLabel9.Text = String.Format("{0:00}:{1:00}:{2:00}", tempoRestante.TotalHours, tempoRestante.Minutes, tempoRestante.Seconds)
+                    MetroLabel9.Text = String.Format("{0:00}:{1:00}:{2:00}", Math.Floor(tempoRestante.TotalHours), tempoRestante.Minutes, tempoRestante.Seconds)
 
                 End If
 
@@ -326,7 +325,7 @@ Partial Public Class frmMain
 
             tempoDecorrido = TimeSpan.FromTicks(DateTime.Now.Ticks - tempoInicio)
 
-            lbl_tempo_decorrido.Text = String.Format("{0:00}:{1:00}:{2:00}", tempoDecorrido.TotalHours, tempoDecorrido.Minutes, tempoDecorrido.Seconds)
+            lbl_tempo_decorrido.Text = String.Format("{0:00}:{1:00}:{2:00}", Math.Floor(tempoDecorrido.TotalHours), tempoDecorrido.Minutes, tempoDecorrido.Seconds)
 
             If velocidadeDownload < 1 Then
                 lblVelocidade.Text = "Velocidade : < 1 KB/s"
@@ -348,11 +347,11 @@ Partial Public Class frmMain
             End If
 
             If velocidadeDownload >= 1 Then
-                tempoRestanteMedia = CInt(tempoDecorrido.TotalSeconds / BytesAtuais)
+                tempoRestanteMedia = tempoDecorrido.TotalSeconds / BytesAtuais
 
                 tempoRestante = TimeSpan.FromSeconds(CType((tempoRestanteMedia * (tamanhoDownload - BytesAtuais)), Double))
 
-                MetroLabel9.Text = String.Format("{0:00}:{1:00}:{2:00}", tempoRestante.TotalHours, tempoRestante.Minutes, tempoRestante.Seconds)
+                MetroLabel9.Text = String.Format("{0:00}:{1:00}:{2:00}", Math.Floor(tempoRestante.TotalHours), tempoRestante.Minutes, tempoRestante.Seconds)
 
             End If
 
@@ -371,7 +370,7 @@ Partial Public Class frmMain
 
             tempoDecorrido = TimeSpan.FromTicks(DateTime.Now.Ticks - tempoInicio)
 
-            lbl_tempo_decorrido.Text = String.Format("{0:00}:{1:00}:{2:00}", tempoDecorrido.TotalHours, tempoDecorrido.Minutes, tempoDecorrido.Seconds)
+            lbl_tempo_decorrido.Text = String.Format("{0:00}:{1:00}:{2:00}", Math.Floor(tempoDecorrido.TotalHours), tempoDecorrido.Minutes, tempoDecorrido.Seconds)
 
             If velocidadeDownload < 1 Then
                 lblVelocidade.Text = "Velocidade : < 1 KB/s"
@@ -391,11 +390,11 @@ Partial Public Class frmMain
             End If
 
             If velocidadeDownload >= 1 Then
-                tempoRestanteMedia = CInt(tempoDecorrido.TotalSeconds / BytesAtuais)
+                tempoRestanteMedia = tempoDecorrido.TotalSeconds / BytesAtuais
 
                 tempoRestante = TimeSpan.FromSeconds(CType((tempoRestanteMedia * (tamanhoDownload - BytesAtuais)), Double))
 
-                MetroLabel9.Text = String.Format("{0:00}:{1:00}:{2:00}", tempoRestante.TotalHours, tempoRestante.Minutes, tempoRestante.Seconds)
+                MetroLabel9.Text = String.Format("{0:00}:{1:00}:{2:00}", Math.Floor(tempoRestante.TotalHours), tempoRestante.Minutes, tempoRestante.Seconds)
 
             End If
 

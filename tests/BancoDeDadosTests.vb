@@ -81,6 +81,22 @@ Public Class BancoDeDadosTests
     End Sub
 
     <Fact>
+    Public Sub Modo_avancado_substitui_o_banco_pelo_backup_restaurado_e_libera_concluir()
+        Preparar()
+        Executar("CREATE DATABASE [_12345678000190_loja]")
+        EscreverBackup(PastaDados & "Restori.bak", "_12345678000190_loja", "CREATE TABLE [dbo].[CLIENTES]( [ID] [int] NOT NULL ) ON [PRIMARY]" & vbLf & "INSERT [dbo].[CLIENTES] ([ID]) VALUES (9)")
+        Dim d = Dialogos.Rodar(Sub(x)
+                                   Using f = AteOsBancos()
+                                       Dialogos.Clicar(f.MetroRadioButton1)
+                                       Dialogos.Clicar(f.MetroRadioButton4)
+                                       Assert.True(Dialogos.AoAlcance(f.btn_concluir_instalacao))
+                                   End Using
+                               End Sub)
+        Assert.Equal("Banco de dados criado com sucesso!", d.Textos.Last())
+        Assert.Equal(9L, CLng(Consultar("SELECT ID FROM CLIENTES", "_12345678000190_loja").Rows(0)(0)))
+    End Sub
+
+    <Fact>
     Public Sub Segundo_passo_nao_substitui_banco_existente_e_avisa_backup_faltando()
         Preparar()
         Apagar("_12345678000190_padaria")
