@@ -36,7 +36,7 @@ Public Class RestauracaoTests
     <Fact>
     Public Sub Assistente_restaura_o_backup_do_cliente()
         Dialogos.Limpar()
-        Apagar("Conec_sql", "_12345678000190loja")
+        Apagar("Conec_sql", "_12345678000190loja", "_12345678000190_loja")
         EscreverBackup("C:\Allerel_Sistemas\Allerel_SistemasGESTOR\@bd_conexoes.bak", "Conec_sql", TabelaConexoes)
         Directory.CreateDirectory(Path.Combine(Dados, "Diretorio_de_backup", Cnpj))
         Publicar("12345678000190loja", BackupGz())
