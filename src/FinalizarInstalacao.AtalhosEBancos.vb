@@ -301,7 +301,7 @@ Partial Public Class FinalizarInstalacao
         ' Database names always carry a leading underscore, so "loja" becomes "_loja".
         ' Label6_Click builds the same name when checking whether it exists.
         Dim var_nome_db As String = "_" & txt_nome_do_banco_de_dados.Text
-        Dim err_classe As Class1
+        Dim err_classe As Mensagem_padrao
         Dim cn As SqlConnection = GetConnection_master()
         Try
             ' Caminho do arquivo .bak e nome do banco de dados
@@ -321,13 +321,13 @@ Partial Public Class FinalizarInstalacao
                 Case "2014"
                     var_caminho = "MSSQL12.SQLEXPRESS"
                 Case Else
-                    err_classe = New Class1("ERRO!" & vbNewLine & "Versão do sqlserver incorreta!" & vbNewLine & vbNewLine)
+                    err_classe = New Mensagem_padrao("ERRO!" & vbNewLine & "Versão do sqlserver incorreta!" & vbNewLine & vbNewLine)
                     err_classe.ShowMessageBox_erro()
                     Exit Sub
             End Select
 
             If Not System.IO.File.Exists(backupFilePath) Then
-                err_classe = New Class1("ERRO!" & vbNewLine & "Banco de dados não localizado!" & vbNewLine & vbNewLine)
+                err_classe = New Mensagem_padrao("ERRO!" & vbNewLine & "Banco de dados não localizado!" & vbNewLine & vbNewLine)
                 err_classe.ShowMessageBox_erro()
                 Exit Sub
             End If
@@ -377,12 +377,12 @@ REPLACE, STATS = 5"
                 cn.Open()
                 cmdRestore.ExecuteNonQuery()
             End Using
-            err_classe = New Class1("SUCESSO!" & vbNewLine & "Banco de dados Implantado com Sucesso!" & vbNewLine & vbNewLine)
+            err_classe = New Mensagem_padrao("SUCESSO!" & vbNewLine & "Banco de dados Implantado com Sucesso!" & vbNewLine & vbNewLine)
             err_classe.ShowMessageBox_sucesso()
             btn_concluir_instalacao.Enabled = True
             btn_concluir_instalacao.Visible = True
         Catch ex As Exception
-            err_classe = New Class1("ERRO!" & vbNewLine & "Não foi possível implantar o banco de dados!" & vbNewLine & vbNewLine)
+            err_classe = New Mensagem_padrao("ERRO!" & vbNewLine & "Não foi possível implantar o banco de dados!" & vbNewLine & vbNewLine)
             err_classe.ShowMessageBox_erro()
         Finally
             ' The Using blocks dispose only the commands, so the connection is closed here on both
@@ -432,11 +432,11 @@ RESTORE DATABASE [Conec_sql] FROM  DISK = N'C:\Allerel_Sistemas\Allerel_Sistemas
                 cn.Open()
                 comando.ExecuteNonQuery()
             End Using
-            Dim err_classe As New Class1("SUCESSO!" & vbNewLine & "Banco de dados Implantado com Sucesso!" & vbNewLine & vbNewLine)
+            Dim err_classe As New Mensagem_padrao("SUCESSO!" & vbNewLine & "Banco de dados Implantado com Sucesso!" & vbNewLine & vbNewLine)
             err_classe.ShowMessageBox_sucesso()
             Return True
         Catch ex As Exception
-            Dim msg As New Class2("Erro: Erro ao gravar conexão do banco de dados " & ex.Message)
+            Dim msg As New Mensagem_aviso("Erro: Erro ao gravar conexão do banco de dados " & ex.Message)
             msg.ShowMessageBox()
         Finally
             If cn.State = ConnectionState.Open Then
@@ -454,7 +454,7 @@ RESTORE DATABASE [Conec_sql] FROM  DISK = N'C:\Allerel_Sistemas\Allerel_Sistemas
             Dim nc As String = "Server=" & IpServidor & "\SQLEXPRESS;Database=" & banco_de_dados & ";User Id=SA;Password=<sa-password>;"
             Testar_conexao_sql_server = New SqlConnection(nc)
         Catch ex As Exception
-            Dim var_msg As Class2 = New Class2("Erro ao tentar conectar(!) " & ex.Message)
+            Dim var_msg As Mensagem_aviso = New Mensagem_aviso("Erro ao tentar conectar(!) " & ex.Message)
             var_msg.ShowMessageBox()
         End Try
 
@@ -477,10 +477,10 @@ RESTORE DATABASE [Conec_sql] FROM  DISK = N'C:\Allerel_Sistemas\Allerel_Sistemas
 
         End Try
 
-        Dim err_classe As Class1
+        Dim err_classe As Mensagem_padrao
 
         If cn.State = ConnectionState.Open Then
-            err_classe = New Class1("O Banco de dados { " & var_stab & " } já existe!")
+            err_classe = New Mensagem_padrao("O Banco de dados { " & var_stab & " } já existe!")
             err_classe.ShowMessageBox_alerta()
 
             cn.Close()

@@ -5,7 +5,7 @@ Imports System.Text
 Partial Public Class FinalizarInstalacao
     Inherits System.Windows.Forms.Form
 
-    Public Function Restaurar_banco_de_dados_modo_replacy(ByVal banco_de_dados As String,
+    Public Function Restaurar_banco_de_dados_modo_replace(ByVal banco_de_dados As String,
                                                           ByVal Versao_tipo_windows32bits As String,
                                                           ByVal Versao_sqlserver2014 As Boolean,
                                                           ByVal Versao_sqlserver2019 As Boolean) As Boolean
@@ -70,7 +70,7 @@ ALTER DATABASE [" + nome_do_banco + "] SET MULTI_USER"
         Return True
     End Function
 
-    Public Function Restaurar_com_witmov(txt_nome_do_banco_de_dados As String)
+    Public Function Restaurar_com_with_move(txt_nome_do_banco_de_dados As String)
 
         Dim DB_RESTORE As String
         Dim cmd_db_restore As SqlCommand
@@ -178,7 +178,7 @@ ALTER DATABASE [" + nome_do_banco + "] SET MULTI_USER"
         Dim Db_Conect As String = ""
         Dim cns_bd_cnpj As SqlConnection = (GetConnection_master())
         ' Open runs outside the Try, so a missing local instance throws to the caller instead of
-        ' showing the Class2 message.
+        ' showing the Mensagem_aviso message.
         cns_bd_cnpj.Open()
 
         Dim query_cnpj_bd As String
@@ -207,7 +207,7 @@ LOG ON
             Cmd_cnpj_bd_A.ExecuteNonQuery()
 
         Catch ex As Exception
-            Dim Classe_2 = New Class2("Erro ao criar banco de dados para conexão: " + ex.Message)
+            Dim Classe_2 = New Mensagem_aviso("Erro ao criar banco de dados para conexão: " + ex.Message)
             Classe_2.ShowMessageBox()
             cns_bd_cnpj.Close()
         End Try
@@ -241,7 +241,7 @@ SET ANSI_PADDING OFF"
             Return True
 
         Catch ex As Exception
-            Dim Classe_2 = New Class2("Erro ao criar banco de dados para conexão: " + ex.Message)
+            Dim Classe_2 = New Mensagem_aviso("Erro ao criar banco de dados para conexão: " + ex.Message)
             Classe_2.ShowMessageBox()
         End Try
         Return False
@@ -256,18 +256,18 @@ SET ANSI_PADDING OFF"
                 Using command As New SqlCommand(query, connection)
                     connection.Open()
                     command.ExecuteNonQuery()
-                    Dim Classe_1 = New Class1("Banco de Conexões criado com sucesso!")
+                    Dim Classe_1 = New Mensagem_padrao("Banco de Conexões criado com sucesso!")
                     Classe_1.ShowMessageBox_sucesso()
 
                     Return True
                 End Using
             End Using
         Catch ex As Exception
-            Dim Classe_2 = New Class2("Erro ao criar banco de conexões" + ex.Message)
+            Dim Classe_2 = New Mensagem_aviso("Erro ao criar banco de conexões" + ex.Message)
             Classe_2.ShowMessageBox()
         End Try
     End Function
-    Private Function Testar_conexa_conecct() As Boolean
+    Private Function Testar_conexao_conect() As Boolean
         Try
             Using conexao = GetConnection_Conect_sql()
                 conexao.Open()
@@ -380,7 +380,7 @@ LOG ON
 
         Catch ex As Exception
             cns_bd_cnpj.Close()
-            Dim Classe_2 = New Class2("Erro ao criar configuração cloud plataforma: " + ex.Message)
+            Dim Classe_2 = New Mensagem_aviso("Erro ao criar configuração cloud plataforma: " + ex.Message)
             Classe_2.ShowMessageBox()
             Exit Sub
         End Try
@@ -413,7 +413,7 @@ SET ANSI_PADDING OFF"
             End With
             Connec_conecta_bd_cnpj.Close()
         Catch ex As Exception
-            Dim Classe_2 = New Class2("Erro ao criar configuração cloud plataforma: " + ex.Message)
+            Dim Classe_2 = New Mensagem_aviso("Erro ao criar configuração cloud plataforma: " + ex.Message)
             Classe_2.ShowMessageBox()
             Exit Sub
         End Try
@@ -445,7 +445,7 @@ SET ANSI_PADDING OFF"
                 conexao.Close()
             End With
         Catch ex As System.Exception
-            Dim Classe_2 = New Class2("Erro ao criar configuração cloud plataforma: " + ex.Message)
+            Dim Classe_2 = New Mensagem_aviso("Erro ao criar configuração cloud plataforma: " + ex.Message)
             Classe_2.ShowMessageBox()
             Exit Sub
         End Try
@@ -462,7 +462,7 @@ SET ANSI_PADDING OFF"
                 conexao.Close()
             End With
         Catch ex As System.Exception
-            Dim Classe_2 = New Class2("Erro ao criar configuração cloud plataforma: " + ex.Message)
+            Dim Classe_2 = New Mensagem_aviso("Erro ao criar configuração cloud plataforma: " + ex.Message)
             Classe_2.ShowMessageBox()
             Exit Sub
         End Try

@@ -43,7 +43,7 @@ Partial Public Class FinalizarInstalacao
     ''' <summary>
     ''' Enables the sa login and gives it the password that the sa connection strings use.
     ''' </summary>
-    Function Alterar_senha_tentativaa_1() As Boolean
+    Function Alterar_senha_tentativa_1() As Boolean
         Try
             Using cn As SqlConnection = GetConnection_master(),
                   cmd As New SqlCommand("ALTER LOGIN [sa] WITH CHECK_POLICY = OFF; ALTER LOGIN [sa] ENABLE; EXEC sp_password @old = NULL, @new = @senha, @loginame = 'sa'", cn)
@@ -59,9 +59,9 @@ Partial Public Class FinalizarInstalacao
         End Try
     End Function
 
-    Function Alterar_senha_tentativaa_versao_antiga() As Boolean
-        Alterar_senha_tentativaa_versao_antiga = Configurar_senha_padrao()
-        lbl_legenda.Text = If(Alterar_senha_tentativaa_versao_antiga, "Senha do sqlserver configurada", "Não foi possível configurar a senha")
+    Function Alterar_senha_tentativa_versao_antiga() As Boolean
+        Alterar_senha_tentativa_versao_antiga = Configurar_senha_padrao()
+        lbl_legenda.Text = If(Alterar_senha_tentativa_versao_antiga, "Senha do sqlserver configurada", "Não foi possível configurar a senha")
     End Function
 
     Sub criar_banco_de_Conexoes_clique()
@@ -99,7 +99,7 @@ Partial Public Class FinalizarInstalacao
     ''' <summary>
     ''' The rows of TB_CN in Conec_sql, or Nothing when they cannot be read.
     ''' </summary>
-    Function Carregar_dados_conexao_concect() As DataTable
+    Function Carregar_dados_conexao_conect() As DataTable
         Try
             Using cn As SqlConnection = GetConnection_Conect_sql(),
                   adaptador As New SqlDataAdapter("SELECT * FROM TB_CN", cn)
@@ -124,12 +124,12 @@ Partial Public Class FinalizarInstalacao
 
     ' The checklist: a check and its fix for each setting this computer needs.
     Private ReadOnly Configuracoes As (Nome As String, Verificar As Func(Of Boolean), Configurar As Action)() = {
-        ("Regra do firewall para o sistema", Function() Veriicar_se_regra_ja_existe("Allerel_SistemasGESTOR"),
-            Sub() Criar_regra_firewal_para_erp("Allerel_SistemasGESTOR", "Allerel Sistemas GESTOR", "C:\Allerel_Sistemas\Allerel_SistemasGESTOR\Allerel_SistemasGESTOR.exe", NetFwTypeLib.NET_FW_RULE_DIRECTION_.NET_FW_RULE_DIR_IN, NetFwTypeLib.NET_FW_ACTION_.NET_FW_ACTION_ALLOW)),
-        ("Regra do firewall para a porta do sqlserver (1433)", Function() Veriicar_se_regra_ja_existe("SQL Server 1433"),
+        ("Regra do firewall para o sistema", Function() Verificar_se_regra_ja_existe("Allerel_SistemasGESTOR"),
+            Sub() Criar_regra_firewall_para_erp("Allerel_SistemasGESTOR", "Allerel Sistemas GESTOR", "C:\Allerel_Sistemas\Allerel_SistemasGESTOR\Allerel_SistemasGESTOR.exe", NetFwTypeLib.NET_FW_RULE_DIRECTION_.NET_FW_RULE_DIR_IN, NetFwTypeLib.NET_FW_ACTION_.NET_FW_ACTION_ALLOW)),
+        ("Regra do firewall para a porta do sqlserver (1433)", Function() Verificar_se_regra_ja_existe("SQL Server 1433"),
             Sub() Criar_regra_para_porta_sql_server("SQL Server 1433", "Porta do sqlserver", 1433)),
         ("Compartilhar a pasta C:\Allerel_Sistemas", Function() Verificar_se_pasta_esta_compartilhada("C:\Allerel_Sistemas"),
-            Sub() Compartilhar_pasta_rais_do_erp("C:\Allerel_Sistemas"))}
+            Sub() Compartilhar_pasta_raiz_do_erp("C:\Allerel_Sistemas"))}
 
     ''' <summary>
     ''' Fills DataGridView1 with each setting and its state: "OK" when its check passes.
@@ -232,11 +232,11 @@ Partial Public Class FinalizarInstalacao
     End Sub
 
     Private Sub MetroRadioButton3_CheckedChanged(sender As Object, e As EventArgs) Handles MetroRadioButton3.CheckedChanged
-        If MetroRadioButton3.Checked AndAlso Restaurar_com_witmov(txt_nome_do_banco_de_dados.Text) Then Mostrar_concluir()
+        If MetroRadioButton3.Checked AndAlso Restaurar_com_with_move(txt_nome_do_banco_de_dados.Text) Then Mostrar_concluir()
     End Sub
 
     Private Sub MetroRadioButton4_CheckedChanged(sender As Object, e As EventArgs) Handles MetroRadioButton4.CheckedChanged
-        If MetroRadioButton4.Checked AndAlso Restaurar_banco_de_dados_modo_replacy(txt_nome_do_banco_de_dados.Text, "", False, True) Then Mostrar_concluir()
+        If MetroRadioButton4.Checked AndAlso Restaurar_banco_de_dados_modo_replace(txt_nome_do_banco_de_dados.Text, "", False, True) Then Mostrar_concluir()
     End Sub
 
     Private Sub Mostrar_concluir()
@@ -254,7 +254,7 @@ Partial Public Class FinalizarInstalacao
     ''' </summary>
     Private Sub btn_concluir_instalacao_Click(sender As Object, e As EventArgs) Handles btn_concluir_instalacao.Click
         If SALVAR(txt_nome_do_banco_de_dados.Text + vbNewLine + Dns.GetHostName(), "Servidor_sql_server") Then
-            Dim msg As New Class1("Parabens. Instação concluida com sucesso!")
+            Dim msg As New Mensagem_padrao("Parabens. Instação concluida com sucesso!")
             msg.ShowMessageBox_sucesso()
             Me.Close()
         End If

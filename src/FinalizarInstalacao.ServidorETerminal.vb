@@ -25,7 +25,7 @@ Partial Public Class FinalizarInstalacao
         End If
     End Sub
 
-    Function Criar_regra_firewal_para_erp(ByVal nome_da_regra As String, description As String, ByVal applicationPath As String, ByVal direction As NetFwTypeLib.NET_FW_RULE_DIRECTION_, ByVal action As NetFwTypeLib.NET_FW_ACTION_) As Boolean
+    Function Criar_regra_firewall_para_erp(ByVal nome_da_regra As String, description As String, ByVal applicationPath As String, ByVal direction As NetFwTypeLib.NET_FW_RULE_DIRECTION_, ByVal action As NetFwTypeLib.NET_FW_ACTION_) As Boolean
 
         Try
 
@@ -49,7 +49,7 @@ Partial Public Class FinalizarInstalacao
 
         End Try
     End Function
-    Function Veriicar_se_regra_ja_existe(ByVal nome_da_regra As String) As Boolean
+    Function Verificar_se_regra_ja_existe(ByVal nome_da_regra As String) As Boolean
         Dim firewallPolicy As NetFwTypeLib.INetFwPolicy2
 
         Try
@@ -91,12 +91,12 @@ Partial Public Class FinalizarInstalacao
         End Try
     End Function
 
-    Function Compartilhar_pasta_rais_do_erp(caminho_da_pasta As String) As Boolean
+    Function Compartilhar_pasta_raiz_do_erp(caminho_da_pasta As String) As Boolean
         Dim nome_de_compartilhamento As String = "Allerel_Sistemas"
 
         ' Verifica se o nome de compartilhamento foi fornecido
         If String.IsNullOrEmpty(nome_de_compartilhamento) Then
-            Dim Msg As New Class2("Falta o nome das Pata")
+            Dim Msg As New Mensagem_aviso("Falta o nome das Pata")
             Msg.ShowMessageBox2()
             Exit Function
         End If
@@ -149,11 +149,11 @@ Partial Public Class FinalizarInstalacao
 
                 ' Verifica o resultado do compartilhamento
                 If result <> 0 Then
-                    Dim Msg As New Class2("FALHA NA OPERAÇÃO" + vbCrLf + vbCrLf + "Não foi possível co" + vbCrLf + vbCrLf + "")
+                    Dim Msg As New Mensagem_aviso("FALHA NA OPERAÇÃO" + vbCrLf + vbCrLf + "Não foi possível co" + vbCrLf + vbCrLf + "")
                     Msg.ShowMessageBox2()
                 End If
             Else
-                Dim msg As New Class2("FALHA NA OPERAÇÃO" + vbCrLf + vbCrLf + "Pasta não enconrada" + vbCrLf + vbCrLf + "")
+                Dim msg As New Mensagem_aviso("FALHA NA OPERAÇÃO" + vbCrLf + vbCrLf + "Pasta não enconrada" + vbCrLf + vbCrLf + "")
                 msg.ShowMessageBox2()
             End If
 
@@ -195,11 +195,11 @@ Partial Public Class FinalizarInstalacao
                 If result = 0 Then
                     Return True
                 Else
-                    Dim Msg As New Class2("FALHA NA OPERAÇÃO" + vbCrLf + vbCrLf + "Não foi possível co" + vbCrLf + vbCrLf + "")
+                    Dim Msg As New Mensagem_aviso("FALHA NA OPERAÇÃO" + vbCrLf + vbCrLf + "Não foi possível co" + vbCrLf + vbCrLf + "")
                     Msg.ShowMessageBox2()
                 End If
             Else
-                Dim msg As New Class2("FALHA NA OPERAÇÃO" + vbCrLf + vbCrLf + "Pasta não enconrada" + vbCrLf + vbCrLf + "")
+                Dim msg As New Mensagem_aviso("FALHA NA OPERAÇÃO" + vbCrLf + vbCrLf + "Pasta não enconrada" + vbCrLf + vbCrLf + "")
                 msg.ShowMessageBox2()
 
             End If
@@ -207,17 +207,17 @@ Partial Public Class FinalizarInstalacao
         Catch ex As Exception
             ' Caso ocorra algum erro ao compartilhar a pasta, ele será exibido
             MessageBox.Show($"Ocorreu um erro ao tentar compartilhar a pasta: {ex.Message}", "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Dim msg As New Class2("FALHA NA OPERAÇÃO" + vbCrLf + "Erro encontrat" + vbCrLf + vbCrLf + "" + ex.Message + "")
+            Dim msg As New Mensagem_aviso("FALHA NA OPERAÇÃO" + vbCrLf + "Erro encontrat" + vbCrLf + vbCrLf + "" + ex.Message + "")
             msg.ShowMessageBox2()
 
         End Try
     End Function
-    Function Verificar_se_pasta_esta_compartilhada(camimnho_da_pasta As String) As Boolean
+    Function Verificar_se_pasta_esta_compartilhada(caminho_da_pasta As String) As Boolean
         ' Obtém o nome da pasta a ser verificada
-        Dim nome As String = New DirectoryInfo(camimnho_da_pasta).Name
+        Dim nome As String = New DirectoryInfo(caminho_da_pasta).Name
 
         ' Configura o objeto WMI para verificar se a pasta está compartilhada
-        Dim query As String = $"SELECT * FROM Win32_Share WHERE Path = '{camimnho_da_pasta.Replace("\", "\\").Replace("'", "\'")}'"
+        Dim query As String = $"SELECT * FROM Win32_Share WHERE Path = '{caminho_da_pasta.Replace("\", "\\").Replace("'", "\'")}'"
         Dim searcher As New ManagementObjectSearcher(query)
         Dim results As ManagementObjectCollection = searcher.Get()
         Dim name As String = ""
@@ -286,13 +286,13 @@ Partial Public Class FinalizarInstalacao
 
 
             If lbl_legenda_mostrar.Text.Contains("Localizado") Then
-                Dim msg As New Class1("Terminal Configurado com sucesso!")
+                Dim msg As New Mensagem_padrao("Terminal Configurado com sucesso!")
                 msg.ShowMessageBox_sucesso()
                 Process.Start("C:\Allerel_Sistemas\Allerel_SistemasGESTOR\Update.exe")
                 Me.Dispose()
                 Exit Sub
             Else
-                Dim msg As New Class2("Configure o Terminal antes")
+                Dim msg As New Mensagem_aviso("Configure o Terminal antes")
                 msg.ShowMessageBox()
                 Exit Sub
             End If
@@ -302,12 +302,12 @@ Partial Public Class FinalizarInstalacao
 
         Label6.Enabled = True
         If rd_servidor.Checked = False And rd_terminal.Checked = False Then
-            Dim Msg As New Class2("OPERAÇÃO INVÁLIDA. " + vbCrLf + vbCrLf + "Antes, marque uma das opções, se é SERVIDOR OU TERMINAL" + vbCrLf + vbCrLf + "")
+            Dim Msg As New Mensagem_aviso("OPERAÇÃO INVÁLIDA. " + vbCrLf + vbCrLf + "Antes, marque uma das opções, se é SERVIDOR OU TERMINAL" + vbCrLf + vbCrLf + "")
             Msg.ShowMessageBox()
         Else
             If rd_servidor.Checked = True Then
                 If txt_nome_fantasia.Text = "" Then
-                    Dim Msg As New Class2("Informe o nome Fantasia")
+                    Dim Msg As New Mensagem_aviso("Informe o nome Fantasia")
                     Msg.ShowMessageBox()
                     Exit Sub
 
@@ -316,20 +316,20 @@ Partial Public Class FinalizarInstalacao
             End If
 
             If txt_nome_do_banco_de_dados.Text = "" Then
-                Dim Msg As New Class2("Informe o nome do banco de dados")
+                Dim Msg As New Mensagem_aviso("Informe o nome do banco de dados")
                 Msg.ShowMessageBox()
                 Exit Sub
 
             End If
 
             If tx_cnpj_do_cliente.Text = "" Then
-                Dim Msg As New Class2("Informe o cnpj do Emitente")
+                Dim Msg As New Mensagem_aviso("Informe o cnpj do Emitente")
                 Msg.ShowMessageBox()
                 Exit Sub
             End If
 
             If Not IsNumeric(tx_cnpj_do_cliente.Text) Then
-                Dim Msg As New Class2("o cnpj está incorreto")
+                Dim Msg As New Mensagem_aviso("o cnpj está incorreto")
                 Msg.ShowMessageBox()
                 Exit Sub
 
@@ -347,7 +347,7 @@ Partial Public Class FinalizarInstalacao
 
                 If Item_deve_ser_ok = "" Then
 
-                    Dim msg As New Class2("OPERAÇÃO INVÁLIDA" + vbCrLf + vbCrLf + "Parce que você executou todas as configurações da Lista" + vbCrLf + vbCrLf + "")
+                    Dim msg As New Mensagem_aviso("OPERAÇÃO INVÁLIDA" + vbCrLf + vbCrLf + "Parce que você executou todas as configurações da Lista" + vbCrLf + vbCrLf + "")
                     msg.ShowMessageBox2()
                     Existe_erro = True
                     Exit For
@@ -356,7 +356,7 @@ Partial Public Class FinalizarInstalacao
 
                 If Item_deve_ser_ok <> "OK" Then
 
-                    Dim msg As New Class2("OPERAÇÃO INVÁLIDA" + vbCrLf + vbCrLf + "Parce que você executou todas as configurações da Lista" + vbCrLf + vbCrLf + "")
+                    Dim msg As New Mensagem_aviso("OPERAÇÃO INVÁLIDA" + vbCrLf + vbCrLf + "Parce que você executou todas as configurações da Lista" + vbCrLf + vbCrLf + "")
                     msg.ShowMessageBox2()
                     Existe_erro = True
                     Exit For
@@ -377,7 +377,7 @@ Partial Public Class FinalizarInstalacao
                 If VerificarSeEServidor() = False Then ' Configurar servidor
                     If Dns.GetHostName <> "SERVIDOR" Then
                         If Alterar_nome_para_servidor() = True Then
-                            Dim Msg As New Class2("ALERTA." + vbCrLf + vbCrLf + "Será necessário reniciar o computador" + vbCrLf + vbCrLf + "")
+                            Dim Msg As New Mensagem_aviso("ALERTA." + vbCrLf + vbCrLf + "Será necessário reniciar o computador" + vbCrLf + vbCrLf + "")
                             Msg.ShowMessageBox2()
                             If MessageBox.Show("Deseja reiniciar o computador agora?", "Pergunta", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                                 Dim time As Integer = 0
@@ -422,7 +422,7 @@ Partial Public Class FinalizarInstalacao
 
                 If Item_deve_ser_ok = "" Or Configurado = True Then
 
-                    Dim Msg As New Class2("OPERAÇÃO INVÁLIDA. " + vbCrLf + vbCrLf + "Antes você deve executar as configurações listadas acima" + vbCrLf + vbCrLf + "")
+                    Dim Msg As New Mensagem_aviso("OPERAÇÃO INVÁLIDA. " + vbCrLf + vbCrLf + "Antes você deve executar as configurações listadas acima" + vbCrLf + vbCrLf + "")
                     Msg.ShowMessageBox()
                     Exit Sub
 
@@ -432,7 +432,7 @@ Partial Public Class FinalizarInstalacao
 
                 If Item_deve_ser_ok.ToString <> "OK" Then
 
-                    Dim Msg4 As New Class2("CONFIGURAÇÕES IMCOMPLETAS." + vbCrLf + vbCrLf + "Pareceque existem configurações pendentes" + vbCrLf + vbCrLf + "")
+                    Dim Msg4 As New Mensagem_aviso("CONFIGURAÇÕES IMCOMPLETAS." + vbCrLf + vbCrLf + "Pareceque existem configurações pendentes" + vbCrLf + vbCrLf + "")
                     Msg4.ShowMessageBox2()
 
                     If MessageBox.Show("Você deseja continuar mesmo assim", "Pergunta", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
@@ -444,19 +444,19 @@ Partial Public Class FinalizarInstalacao
                 End If
 
                 If VerificarSeEServidor() = False Then
-                    Dim Msg As New Class2("OPERAÇÃO INVÁLIDA. " + vbCrLf + vbCrLf + "O Servidor Sqlserver não está instalado" + vbCrLf + vbCrLf + "")
+                    Dim Msg As New Mensagem_aviso("OPERAÇÃO INVÁLIDA. " + vbCrLf + vbCrLf + "O Servidor Sqlserver não está instalado" + vbCrLf + vbCrLf + "")
                     Msg.ShowMessageBox()
                     Exit Sub
                 End If
             End If
 
             If txt_nome_do_banco_de_dados.Text.Contains(tx_cnpj_do_cliente.Text) = False And rd_terminal.Checked = False Then
-                Dim Msg As New Class2("OPERAÇÃO INVÁLIDA. " + vbCrLf + vbCrLf + "O nome do banco de dados está incorreto" + vbCrLf + vbCrLf + "Obserrve: O nome do baco de dados pode ser diferente do cnpj do " + vbCrLf + "emitente, porem deverra conter o cnpj do emitente junto ao nome" + vbCrLf + "do banco de dados. " + vbCrLf + "Ex: se o cnpj for 22.222.222/000-00" + vbCrLf + "o nome do banco de dados poderia ser : 2222222200000_teste ou 2222222200000_chapadina " + vbCrLf + "e assim por diante" + vbCrLf + vbCrLf + "")
+                Dim Msg As New Mensagem_aviso("OPERAÇÃO INVÁLIDA. " + vbCrLf + vbCrLf + "O nome do banco de dados está incorreto" + vbCrLf + vbCrLf + "Obserrve: O nome do baco de dados pode ser diferente do cnpj do " + vbCrLf + "emitente, porem deverra conter o cnpj do emitente junto ao nome" + vbCrLf + "do banco de dados. " + vbCrLf + "Ex: se o cnpj for 22.222.222/000-00" + vbCrLf + "o nome do banco de dados poderia ser : 2222222200000_teste ou 2222222200000_chapadina " + vbCrLf + "e assim por diante" + vbCrLf + vbCrLf + "")
                 Msg.ShowMessageBox()
 
             Else
                 If tx_cnpj_do_cliente.Text = vbNullString And rd_terminal.Checked = False Then
-                    Dim Msg As New Class2("OPERAÇÃO INVÁLIDA. " + vbCrLf + vbCrLf + "Informe o cnpj da Empresa" + vbCrLf + vbCrLf + "")
+                    Dim Msg As New Mensagem_aviso("OPERAÇÃO INVÁLIDA. " + vbCrLf + vbCrLf + "Informe o cnpj da Empresa" + vbCrLf + vbCrLf + "")
                     Msg.ShowMessageBox()
                     Exit Sub
 
@@ -468,7 +468,7 @@ Partial Public Class FinalizarInstalacao
                     MetroPanel1.Width = 978 'aumeta o largura do panel 1 para exibir a tela do servidor
                 Else
                     If rd_terminal.Checked Then
-                        Dim Msg As New Class1("Terminal Configurado com sucesso!")
+                        Dim Msg As New Mensagem_padrao("Terminal Configurado com sucesso!")
                         Msg.ShowMessageBox_sucesso()
                         Process.Start("C:\Allerel_Sistemas\Allerel_SistemasGESTOR\Update.exe")
                         Me.Dispose()
@@ -480,7 +480,7 @@ Partial Public Class FinalizarInstalacao
 
     End Sub
 
-    Private Function Baixar_arqiivo_de_configuracao() As Boolean
+    Private Function Baixar_arquivo_de_configuracao() As Boolean
 
         Dim arquivoDestino As String = "C:\Allerel_Sistemas\SGV_Servidor\Servidor_sql_server.txt"
 
@@ -498,7 +498,7 @@ Partial Public Class FinalizarInstalacao
 
         End Try
     End Function
-    Function Lerarquivo_txt_configuracao(Linha As Integer) As String
+    Function Ler_arquivo_txt_configuracao(Linha As Integer) As String
 
         Try
             Dim Arquivo_entrada As New StreamReader("C:\Allerel_Sistemas\SGV_Servidor\Servidor_sql_server.txt")
@@ -522,29 +522,29 @@ Partial Public Class FinalizarInstalacao
 
 
         Dim tabela_de_dados As New DataTable
-        tabela_de_dados = Carregar_dados_conexao_concect()
+        tabela_de_dados = Carregar_dados_conexao_conect()
 
         If tabela_de_dados Is Nothing OrElse tabela_de_dados.Rows.Count = 0 Then
 
-            Baixar_arqiivo_de_configuracao()
+            Baixar_arquivo_de_configuracao()
 
             If File.Exists("C:\Allerel_Sistemas\SGV_Servidor\Servidor_sql_server.txt") Then
                 Dim nome_da_instancia As String = ""
-                nome_da_instancia = Lerarquivo_txt_configuracao(1).Trim.TrimStart.TrimEnd
-                If Testar_conexa_com_instancia(nome_da_instancia, "_" & txt_nome_do_banco_de_dados.Text) = True Then
-                    Dim msg As New Class1("INSTÂNCIA CONECTADA!. " + vbCrLf + vbCrLf + "Legal! show" + vbCrLf + "Conexão efetuada com sucesso" + vbCrLf + "Terminal conectado com sucesso ao banco de dados!" + vbCrLf + "")
+                nome_da_instancia = Ler_arquivo_txt_configuracao(1).Trim.TrimStart.TrimEnd
+                If Testar_conexao_com_instancia(nome_da_instancia, "_" & txt_nome_do_banco_de_dados.Text) = True Then
+                    Dim msg As New Mensagem_padrao("INSTÂNCIA CONECTADA!. " + vbCrLf + vbCrLf + "Legal! show" + vbCrLf + "Conexão efetuada com sucesso" + vbCrLf + "Terminal conectado com sucesso ao banco de dados!" + vbCrLf + "")
                     msg.ShowMessageBox_sucesso()
                     msg.ShowMessageBox_sucesso()
                     Application.Exit()
                     Exit Function
                 Else
-                    Dim msg As New Class1("NAO CONECTADO!. " + vbCrLf + vbCrLf + "falha na conexão" + vbCrLf + "alguns pontos pode ser o motivo" + vbCrLf + "* --------------------------------**" + vbCrLf + "1 - Verifique o Firewal" + vbCrLf + "2 - Verifique o Sql Browser" + vbCrLf + "3 - Configuração do Servidor" + vbCrLf + vbCrLf + "Verifique os pontos acima por favor" + vbCrLf + "")
+                    Dim msg As New Mensagem_padrao("NAO CONECTADO!. " + vbCrLf + vbCrLf + "falha na conexão" + vbCrLf + "alguns pontos pode ser o motivo" + vbCrLf + "* --------------------------------**" + vbCrLf + "1 - Verifique o Firewal" + vbCrLf + "2 - Verifique o Sql Browser" + vbCrLf + "3 - Configuração do Servidor" + vbCrLf + vbCrLf + "Verifique os pontos acima por favor" + vbCrLf + "")
                     msg.ShowMessageBox_erro()
                     Application.Exit()
                     Exit Function
                 End If
             Else
-                Dim msg As New Class1("FALHA BAIXAR ARQUIVO. " + vbCrLf + vbCrLf + "Lembre-se, antes você tem que configurar o servidor")
+                Dim msg As New Mensagem_padrao("FALHA BAIXAR ARQUIVO. " + vbCrLf + vbCrLf + "Lembre-se, antes você tem que configurar o servidor")
                 msg.ShowMessageBox_alerta()
                 Exit Function
             End If
@@ -576,26 +576,26 @@ Partial Public Class FinalizarInstalacao
                 lbl_legenda_mostrar.Text = "Sevidor Localizado! {{ Testando conexão com sqlserver }}..."
                 Refresh()
 
-                If Testar_conexa_com_instancia(terminal_Servidor, "_" + Nome_banco_de_dados) Then
+                If Testar_conexao_com_instancia(terminal_Servidor, "_" + Nome_banco_de_dados) Then
 
                     lbl_legenda_mostrar.Text = "Sevidor Localizado! {{ Sucesso! }}..."
 
                     Refresh()
                     SALVAR(txt_nome_do_banco_de_dados.Text + vbNewLine + terminal_Servidor, "Servidor_sql_server")
-                    Dim msg As New Class1("INSTÂNCIA CONECTADA!. " + vbCrLf + vbCrLf + "Legal! show" + vbCrLf + "Conexão efetuada com sucesso" + vbCrLf + "Terminal conectado com sucesso ao banco de dados!" + vbCrLf + "")
+                    Dim msg As New Mensagem_padrao("INSTÂNCIA CONECTADA!. " + vbCrLf + vbCrLf + "Legal! show" + vbCrLf + "Conexão efetuada com sucesso" + vbCrLf + "Terminal conectado com sucesso ao banco de dados!" + vbCrLf + "")
                     msg.ShowMessageBox_sucesso()
                     Application.Exit()
 
                 Else
-                    Baixar_arqiivo_de_configuracao()
+                    Baixar_arquivo_de_configuracao()
                     Dim nome_da_instancia As String = ""
-                    nome_da_instancia = Lerarquivo_txt_configuracao(1).Trim.TrimStart.TrimEnd
-                    If Testar_conexa_com_instancia(nome_da_instancia, "_" & txt_nome_do_banco_de_dados.Text) = True Then
-                        Dim msg As New Class1("INSTÂNCIA CONECTADA!. " + vbCrLf + vbCrLf + "Legal! show" + vbCrLf + "Conexão efetuada com sucesso" + vbCrLf + "Terminal conectado com sucesso ao banco de dados!" + vbCrLf + "")
+                    nome_da_instancia = Ler_arquivo_txt_configuracao(1).Trim.TrimStart.TrimEnd
+                    If Testar_conexao_com_instancia(nome_da_instancia, "_" & txt_nome_do_banco_de_dados.Text) = True Then
+                        Dim msg As New Mensagem_padrao("INSTÂNCIA CONECTADA!. " + vbCrLf + vbCrLf + "Legal! show" + vbCrLf + "Conexão efetuada com sucesso" + vbCrLf + "Terminal conectado com sucesso ao banco de dados!" + vbCrLf + "")
                         msg.ShowMessageBox_sucesso()
                         Application.Exit()
                     Else
-                        Dim msg As New Class1("NAO CONECTADO!. " + vbCrLf + vbCrLf + "falha na conexão" + vbCrLf + "alguns pontos pode ser o motivo" + vbCrLf + "* --------------------------------**" + vbCrLf + "1 - Verifique o Firewal" + vbCrLf + "2 - Verifique o Sql Browser" + vbCrLf + "3 - Configuração do Servidor" + vbCrLf + vbCrLf + "Verifique os pontos acima por favor" + vbCrLf + "")
+                        Dim msg As New Mensagem_padrao("NAO CONECTADO!. " + vbCrLf + vbCrLf + "falha na conexão" + vbCrLf + "alguns pontos pode ser o motivo" + vbCrLf + "* --------------------------------**" + vbCrLf + "1 - Verifique o Firewal" + vbCrLf + "2 - Verifique o Sql Browser" + vbCrLf + "3 - Configuração do Servidor" + vbCrLf + vbCrLf + "Verifique os pontos acima por favor" + vbCrLf + "")
                         msg.ShowMessageBox_erro()
                         Application.Exit()
                     End If
@@ -609,15 +609,15 @@ Partial Public Class FinalizarInstalacao
                 'se não achar o txt fazer uma consulta na net
                 'ler o TXT 
 
-                Baixar_arqiivo_de_configuracao()
+                Baixar_arquivo_de_configuracao()
                 Dim nome_da_instancia As String = ""
-                nome_da_instancia = Lerarquivo_txt_configuracao(1).Trim.TrimStart.TrimEnd
-                If Testar_conexa_com_instancia(nome_da_instancia, "_" & txt_nome_do_banco_de_dados.Text) = True Then
-                    Dim msg As New Class1("INSTÂNCIA CONECTADA!. " + vbCrLf + vbCrLf + "Legal! show" + vbCrLf + "Conexão efetuada com sucesso" + vbCrLf + "Terminal conectado com sucesso ao banco de dados!" + vbCrLf + "")
+                nome_da_instancia = Ler_arquivo_txt_configuracao(1).Trim.TrimStart.TrimEnd
+                If Testar_conexao_com_instancia(nome_da_instancia, "_" & txt_nome_do_banco_de_dados.Text) = True Then
+                    Dim msg As New Mensagem_padrao("INSTÂNCIA CONECTADA!. " + vbCrLf + vbCrLf + "Legal! show" + vbCrLf + "Conexão efetuada com sucesso" + vbCrLf + "Terminal conectado com sucesso ao banco de dados!" + vbCrLf + "")
                     msg.ShowMessageBox_sucesso()
                     Application.Exit()
                 Else
-                    Dim msg As New Class1("NAO CONECTADO!. " + vbCrLf + vbCrLf + "falha na conexão" + vbCrLf + "alguns pontos pode ser o motivo" + vbCrLf + "* --------------------------------**" + vbCrLf + "1 - Verifique o Firewal" + vbCrLf + "2 - Verifique o Sql Browser" + vbCrLf + "3 - Configuração do Servidor" + vbCrLf + vbCrLf + "Verifique os pontos acima por favor" + vbCrLf + "")
+                    Dim msg As New Mensagem_padrao("NAO CONECTADO!. " + vbCrLf + vbCrLf + "falha na conexão" + vbCrLf + "alguns pontos pode ser o motivo" + vbCrLf + "* --------------------------------**" + vbCrLf + "1 - Verifique o Firewal" + vbCrLf + "2 - Verifique o Sql Browser" + vbCrLf + "3 - Configuração do Servidor" + vbCrLf + vbCrLf + "Verifique os pontos acima por favor" + vbCrLf + "")
                     msg.ShowMessageBox_erro()
                     Application.Exit()
                 End If
@@ -626,7 +626,7 @@ Partial Public Class FinalizarInstalacao
         End If
 
     End Function
-    Private Function Testar_conexa_com_instancia(nome_do_servidor As String, nome_do_db As String) As Boolean
+    Private Function Testar_conexao_com_instancia(nome_do_servidor As String, nome_do_db As String) As Boolean
 
         Dim connection = GetConnection_sqlserver(nome_do_servidor, nome_do_db)
 
@@ -637,7 +637,7 @@ Partial Public Class FinalizarInstalacao
             Return True
 
         Catch error_exception As Exception
-            Dim alert As New Class2("Erro ao conectar com a Instância" + vbCrLf + "Erro: " & error_exception.Message)
+            Dim alert As New Mensagem_aviso("Erro ao conectar com a Instância" + vbCrLf + "Erro: " & error_exception.Message)
             alert.ShowMessageBox()
             connection.Close()
 
@@ -673,7 +673,7 @@ Partial Public Class FinalizarInstalacao
 
         If btn_marcar_sqlserver_2019.BackgroundImage Is pic_desmarcado.BackgroundImage And btn_marcar_sqlserver_2022.BackgroundImage Is pic_desmarcado.BackgroundImage And btn_marcar_versao_2025.BackgroundImage Is pic_desmarcado.BackgroundImage Then
 
-            Dim Msg As New Class2("OPERAÇÃO INVÁLIDA. " + vbCrLf + "Selecione a Versã do Banco de dados" + vbCrLf + "")
+            Dim Msg As New Mensagem_aviso("OPERAÇÃO INVÁLIDA. " + vbCrLf + "Selecione a Versã do Banco de dados" + vbCrLf + "")
             Msg.ShowMessageBox()
             Exit Sub
 
@@ -684,10 +684,10 @@ Partial Public Class FinalizarInstalacao
 
 
             If MetroCheckBox2.Checked Then
-                Alterar_senha_tentativaa_versao_antiga()
+                Alterar_senha_tentativa_versao_antiga()
             Else
 
-                Alterar_senha_tentativaa_1()
+                Alterar_senha_tentativa_1()
 
             End If
 

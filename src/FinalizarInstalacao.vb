@@ -102,8 +102,8 @@ Partial Public Class FinalizarInstalacao
     Dim WithEvents client As New WebClient()
     Dim Computador_servidor As Boolean
     Dim Destino_do_arquivo_de_update As String
-    Dim pacote_isntalado As Boolean
-    Dim Tipo_de_donwload As String
+    Dim pacote_instalado As Boolean
+    Dim Tipo_de_download As String
     Private streamFonte As FileStream
     Private streamDestino As FileStream
     Private streamCompactado As GZipStream

@@ -21,7 +21,7 @@ Module Funcoes
 
     Public INSTALACAO_UNINFE_MONITOR As Boolean
     Public INSTALACAO_UNINFE_IMPRESSORA As Boolean
-    Public INSTALACAO_ACCESS_RUMTIME As Boolean
+    Public INSTALACAO_ACCESS_RUNTIME As Boolean
 
 
 
@@ -34,14 +34,14 @@ Module Funcoes
     Public Property BD As Boolean
 
     Public Property NOVA_ATUALIZACAO_ERP As Boolean
-    Public Property NOVA_ATUALIZACAO_BANCO_DADS As Boolean
+    Public Property NOVA_ATUALIZACAO_BANCO_DADOS As Boolean
     Public BAIXOU_DADOS As Boolean
     Public Property Verifica_Atualizado As Boolean
 
 
     Public Property _Banco_destatualizado As Boolean
     Public Property _AtualizarBanco As Boolean
-    Public Property _Verificou_Atualizacao_bancode_de_dados As Boolean
+    Public Property _Verificou_Atualizacao_banco_de_dados As Boolean
     Public Property _Verificou_Atualizador As Boolean
     Public Property _Instalar_atualizador As Boolean
     Public Property Modulo_Selecionado As String
@@ -58,7 +58,7 @@ Module Funcoes
     Public Property arquivoDestino As String
 
     Public Property downloading As WebClient = New WebClient
-    Public Property downloading_2 As WebClient = New WebClient
+    Public Property downloading_instalacao As WebClient = New WebClient
 
     ' bandeira para dizer que existe um timer ativado
     Public Property timerID As IntPtr = 0
@@ -81,11 +81,11 @@ Module Funcoes
     Public Property tempoInicio As Long
     Public Property tempoDecorrido As TimeSpan
     Public Property tempoRestante As TimeSpan
-    Public Property _NaoTem_VErsao_do_Sistema As Double
+    Public Property _NaoTem_Versao_do_Sistema As Double
     Public Property tempoRestanteMedia As Double
 
 
-    Public Property _NaoTem_VErsao_do_do_banco As Double
+    Public Property _NaoTem_Versao_do_banco As Double
 
     Public Function LimparDados()
         BytesAtuais = 0
@@ -123,7 +123,7 @@ Module Funcoes
 
     End Function
 
-    Public Function Pegar_Vesao_Modulos(Caminho As String)
+    Public Function Pegar_Versao_Modulos(Caminho As String)
         Retorno_Versao = Nothing
 
         Dim relevantes As New StreamReader(Caminho)
@@ -131,11 +131,11 @@ Module Funcoes
         relevantes.Close()
     End Function
 
-    Public Function Baixar_arquivo_atualizado(UrlOrigem As String, DestingoDonwload As String) As Boolean
+    Public Function Baixar_arquivo_atualizado(UrlOrigem As String, DestinoDownload As String) As Boolean
         Try
 
             uriOrigem = New Uri(UrlOrigem)
-            arquivoDestino = DestingoDonwload
+            arquivoDestino = DestinoDownload
 
             downloading.DownloadFileAsync(uriOrigem, arquivoDestino)
             Return True
@@ -145,13 +145,13 @@ Module Funcoes
         End Try
     End Function
 
-    Public Function Baixar_arquivo_instalacao(UrlOrigem As String, DestingoDonwload As String) As Boolean
+    Public Function Baixar_arquivo_instalacao(UrlOrigem As String, DestinoDownload As String) As Boolean
         Try
 
             uriOrigem = New Uri(UrlOrigem)
-            arquivoDestino = DestingoDonwload
+            arquivoDestino = DestinoDownload
 
-            downloading_2.DownloadFileAsync(uriOrigem, arquivoDestino)
+            downloading_instalacao.DownloadFileAsync(uriOrigem, arquivoDestino)
             Return True
 
         Catch ex As Exception
@@ -162,10 +162,10 @@ Module Funcoes
     Public Function Comparar_arquivos(OrigemCopia As String, Destino As String) As Boolean
         Try
 
-            Pegar_Vesao_Modulos(Destino)
+            Pegar_Versao_Modulos(Destino)
             Dim versao_destino = Retorno_Versao
 
-            Pegar_Vesao_Modulos(OrigemCopia)
+            Pegar_Versao_Modulos(OrigemCopia)
             Dim versao_atual = Retorno_Versao
 
             If versao_destino <> versao_atual Then
@@ -184,7 +184,7 @@ Module Funcoes
 
     End Function
 
-    Public Function CancelarDwonload()
+    Public Function CancelarDownload()
         Try
             If timerID.ToInt32 > 0 Then SystemEvents.KillTimer(timerID) : timerID = Nothing
             ' Cancela o download
@@ -201,7 +201,7 @@ Module Funcoes
         End Try
     End Function
 
-    Public Function Instalar000001(Destino As String, Origem As String) As Boolean
+    Public Function Instalar_com_winrar(Destino As String, Origem As String) As Boolean
 
 
         frmMain.lbl_instalando.Text = "Instalando Atualização....."
@@ -263,7 +263,7 @@ Module Funcoes
         End If
     End Function
 
-    Public Function Descompatar(ArquivoOrigem As String, ArquivoDestino As String, pastaTrabalho As String) As Boolean
+    Public Function Descompactar(ArquivoOrigem As String, ArquivoDestino As String, pastaTrabalho As String) As Boolean
 
         Try
             Dim retorno As RegistryKey

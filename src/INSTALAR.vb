@@ -46,8 +46,8 @@ Public Class INSTALAR
     Dim _CNPJ_CLIENTE As String
     Dim _UPDATE_UNINFE_WEB As Boolean
     Dim _EmTerminal_Server As String
-    Dim _PATHC_DOWNLOAD As String
-    Dim _DONWLOAD_AUTOMATICO As Boolean
+    Dim _PATH_DOWNLOAD As String
+    Dim _DOWNLOAD_AUTOMATICO As Boolean
 
     Private Property VERSAO_DESKTOP As String
         Get
@@ -86,20 +86,20 @@ Public Class INSTALAR
         End Set
     End Property
 
-    Public Property PATHC_DOWNLOAD As String
+    Public Property PATH_DOWNLOAD As String
         Get
-            Return _PATHC_DOWNLOAD
+            Return _PATH_DOWNLOAD
         End Get
         Set(value As String)
-            _PATHC_DOWNLOAD = value
+            _PATH_DOWNLOAD = value
         End Set
     End Property
-    Public Property DONWLOAD_AUTOMATICO As Boolean
+    Public Property DOWNLOAD_AUTOMATICO As Boolean
         Get
-            Return _DONWLOAD_AUTOMATICO
+            Return _DOWNLOAD_AUTOMATICO
         End Get
         Set(value As Boolean)
-            _DONWLOAD_AUTOMATICO = value
+            _DOWNLOAD_AUTOMATICO = value
         End Set
     End Property
     Dim streamFonte As FileStream
@@ -209,7 +209,7 @@ Public Class INSTALAR
         Next
         Return True
     End Function
-    Function Descompar_arquiso_gz(ByVal arquivoOrigem As String, ByVal arquivoDestino As String)
+    Function Descompactar_arquivo_gz(ByVal arquivoOrigem As String, ByVal arquivoDestino As String)
         Try
             streamFonte = New FileStream(arquivoOrigem, FileMode.Open, FileAccess.Read)
             streamDestino = New FileStream(arquivoDestino, FileMode.Create, FileAccess.Write)
@@ -463,7 +463,7 @@ Public Class INSTALAR
 
         MetroButton5.BackColor = MetroFramework.MetroColors.Blue
 
-        If DONWLOAD_AUTOMATICO = True Then
+        If DOWNLOAD_AUTOMATICO = True Then
             Executa()
             MetroButton5.Enabled = False
             MetroButton6.Enabled = False
@@ -478,19 +478,19 @@ Public Class INSTALAR
             If JFP = True Then
                 Dim arquivoDestino As String = "C:\Allerel_Sistemas\Allerel_SistemasGESTOR\" + Replace(Replace("Update.exe.gz", ".gz", ""), ".exe", "") + ".exe"
                 Dim arquivoOrigem As String = "C:\Allerel_Sistemas\Atualizador\Update.exe.gz"
-                If Descompar_arquiso_gz(arquivoOrigem, arquivoDestino) = False Then
+                If Descompactar_arquivo_gz(arquivoOrigem, arquivoDestino) = False Then
                     MsgBox("Erro ao descompactar os Arquivos .exe")
                 End If
 
                 Dim arquivoDestino1 As String = "C:\Allerel_Sistemas\Allerel_SistemasGESTOR\" + Replace(Replace("Update.exe.config.gz", ".gz", ""), ".exe.config", "") + ".exe.config"
                 Dim arquivoOrigem1 As String = "C:\Allerel_Sistemas\UPDATE\Update.exe.config.gz"
-                If Descompar_arquiso_gz(arquivoOrigem1, arquivoDestino1) = False Then
+                If Descompactar_arquivo_gz(arquivoOrigem1, arquivoDestino1) = False Then
                     MsgBox("Erro ao descompactar os Arquivos .Exe.config")
                 End If
 
                 Dim arquivoDestino2 As String = "C:\Allerel_Sistemas\Allerel_SistemasGESTOR\" + Replace(Replace("Update.xml.gz", ".gz", ""), ".xml", "") + ".xml"
                 Dim arquivoOrigem2 As String = "C:\Allerel_Sistemas\UPDATE\Update.xml.gz"
-                If Descompar_arquiso_gz(arquivoOrigem2, arquivoDestino2) = False Then
+                If Descompactar_arquivo_gz(arquivoOrigem2, arquivoDestino2) = False Then
                     MsgBox("Erro ao descompactar os Arquivos .xml")
                 End If
 
@@ -587,7 +587,7 @@ Public Class INSTALAR
 
         End Try
     End Function
-    Sub Excluir_maximo_de_arquivos_anterios()
+    Sub Excluir_maximo_de_arquivos_anteriores()
         Try
             Apagar_arquivos("C:\Allerel_Sistemas\Allerel_SistemasGESTOR")
 
@@ -642,7 +642,7 @@ Public Class INSTALAR
                                     Dim arquivoDestino As String = "C:\Allerel_Sistemas\Allerel_SistemasGESTOR\" + Replace(Replace(DataGridView1.Rows(Nx).Cells(0).Value, ".gz", ""), ".dll", "") + ".dll"
                                     Dim arquivoOrigem As String = "C:\Allerel_Sistemas\UPDATE\" & DataGridView1.Rows(Nx).Cells(0).Value
 
-                                    If Descompar_arquiso_gz(arquivoOrigem, arquivoDestino) = False Then
+                                    If Descompactar_arquivo_gz(arquivoOrigem, arquivoDestino) = False Then
                                     End If
 
                                 End If
@@ -658,7 +658,7 @@ Public Class INSTALAR
                                     DataGridView1.Rows(Nx).Cells(0).Value <> "Update.exe.gz" Then
                                         Dim arquivoDestino3 As String = "C:\Allerel_Sistemas\Allerel_SistemasGESTOR\" + Replace(Replace(DataGridView1.Rows(Nx).Cells(0).Value, ".gz", ""), ".exe", "") + ".exe"
                                         Dim arquivoOrigem3 As String = "C:\Allerel_Sistemas\UPDATE\" & DataGridView1.Rows(Nx).Cells(0).Value
-                                        If Descompar_arquiso_gz(arquivoOrigem3, arquivoDestino3) = False Then
+                                        If Descompactar_arquivo_gz(arquivoOrigem3, arquivoDestino3) = False Then
                                         End If
 
                                     End If
@@ -668,28 +668,28 @@ Public Class INSTALAR
                                 If DataGridView1.Rows(Nx).Cells(0).Value.ToString.Contains(".jpg") Then
                                     Dim arquivoDestino3 As String = "C:\Allerel_Sistemas\Allerel_SistemasGESTOR\Pub\" + Replace(Replace(DataGridView1.Rows(Nx).Cells(0).Value, ".gz", ""), ".jpg", "") + ".jpg"
                                     Dim arquivoOrigem3 As String = "C:\Allerel_Sistemas\UPDATE\" & DataGridView1.Rows(Nx).Cells(0).Value
-                                    If Descompar_arquiso_gz(arquivoOrigem3, arquivoDestino3) = False Then
+                                    If Descompactar_arquivo_gz(arquivoOrigem3, arquivoDestino3) = False Then
                                     End If
 
                                 End If
                                 If DataGridView1.Rows(Nx).Cells(0).Value.ToString.Contains(".jpeg") Then
                                     Dim arquivoDestino4 As String = "C:\Allerel_Sistemas\Allerel_SistemasGESTOR\Pub\" + Replace(Replace(DataGridView1.Rows(Nx).Cells(0).Value, ".gz", ""), ".jpeg", "") + ".jpeg"
                                     Dim arquivoOrigem4 As String = "C:\Allerel_Sistemas\UPDATE\" & DataGridView1.Rows(Nx).Cells(0).Value
-                                    If Descompar_arquiso_gz(arquivoOrigem4, arquivoDestino4) = False Then
+                                    If Descompactar_arquivo_gz(arquivoOrigem4, arquivoDestino4) = False Then
                                     End If
 
                                 End If
                                 If DataGridView1.Rows(Nx).Cells(0).Value.ToString.Contains(".png") Then
                                     Dim arquivoDestino5 As String = "C:\Allerel_Sistemas\Allerel_SistemasGESTOR\Pub\" + Replace(Replace(DataGridView1.Rows(Nx).Cells(0).Value, ".gz", ""), ".png", "") + ".png"
                                     Dim arquivoOrigem5 As String = "C:\Allerel_Sistemas\UPDATE\" & DataGridView1.Rows(Nx).Cells(0).Value
-                                    If Descompar_arquiso_gz(arquivoOrigem5, arquivoDestino5) = False Then
+                                    If Descompactar_arquivo_gz(arquivoOrigem5, arquivoDestino5) = False Then
                                     End If
 
                                 End If
                                 If DataGridView1.Rows(Nx).Cells(0).Value.ToString.Contains(".rpt") Then
                                     Dim arquivoDestino6 As String = "C:\Allerel_Sistemas\Allerel_SistemasGESTOR\Relatorios\" + Replace(Replace(DataGridView1.Rows(Nx).Cells(0).Value, ".gz", ""), ".rpt", "") + ".rpt"
                                     Dim arquivoOrigem6 As String = "C:\Allerel_Sistemas\UPDATE\" & DataGridView1.Rows(Nx).Cells(0).Value
-                                    If Descompar_arquiso_gz(arquivoOrigem6, arquivoDestino6) = False Then
+                                    If Descompactar_arquivo_gz(arquivoOrigem6, arquivoDestino6) = False Then
                                     End If
 
                                 End If
@@ -701,14 +701,14 @@ Public Class INSTALAR
 
                                     Dim arquivoDestino7 As String = "C:\Allerel_Sistemas\Allerel_SistemasGESTOR\" + Replace(Replace(DataGridView1.Rows(Nx).Cells(0).Value, ".gz", ""), ".xml", "") + ".xml"
                                     Dim arquivoOrigem7 As String = "C:\Allerel_Sistemas\UPDATE\" & DataGridView1.Rows(Nx).Cells(0).Value
-                                    If Descompar_arquiso_gz(arquivoOrigem7, arquivoDestino7) = False Then
+                                    If Descompactar_arquivo_gz(arquivoOrigem7, arquivoDestino7) = False Then
                                     End If
 
                                 End If
                                 If DataGridView1.Rows(Nx).Cells(0).Value.ToString.Contains(".xml") Then
                                     Dim arquivoDestino8 As String = "C:\Allerel_Sistemas\Allerel_SistemasGESTOR\" + Replace(Replace(DataGridView1.Rows(Nx).Cells(0).Value, ".gz", ""), ".xml", "") + ".xml"
                                     Dim arquivoOrigem8 As String = "C:\Allerel_Sistemas\UPDATE\" & DataGridView1.Rows(Nx).Cells(0).Value
-                                    If Descompar_arquiso_gz(arquivoOrigem8, arquivoDestino8) = False Then
+                                    If Descompactar_arquivo_gz(arquivoOrigem8, arquivoDestino8) = False Then
                                     End If
 
                                 End If
@@ -720,19 +720,19 @@ Public Class INSTALAR
 
                                     Dim arquivoDestino9 As String = "C:\Allerel_Sistemas\Allerel_SistemasGESTOR\" + Replace(Replace(DataGridView1.Rows(Nx).Cells(0).Value, ".gz", ""), ".exe.config", "") + ".exe.config"
                                     Dim arquivoOrigem9 As String = "C:\Allerel_Sistemas\UPDATE\" & DataGridView1.Rows(Nx).Cells(0).Value
-                                    If Descompar_arquiso_gz(arquivoOrigem9, arquivoDestino9) = False Then
+                                    If Descompactar_arquivo_gz(arquivoOrigem9, arquivoDestino9) = False Then
                                     End If
                                 End If
                                 If DataGridView1.Rows(Nx).Cells(0).Value.ToString.Contains(".frx") Then
                                     Dim arquivoDestino10 As String = "C:\Allerel_Sistemas\Allerel_SistemasGESTOR\" + Replace(Replace(DataGridView1.Rows(Nx).Cells(0).Value, ".gz", ""), ".frx", "") + ".frx"
                                     Dim arquivoOrigem10 As String = "C:\Allerel_Sistemas\UPDATE\" & DataGridView1.Rows(Nx).Cells(0).Value
-                                    If Descompar_arquiso_gz(arquivoOrigem10, arquivoDestino10) = False Then
+                                    If Descompactar_arquivo_gz(arquivoOrigem10, arquivoDestino10) = False Then
                                     End If
                                 End If
                                 If DataGridView1.Rows(Nx).Cells(0).Value.ToString.Contains(".pdf") Then
                                     Dim arquivoDestino11 As String = "C:\Allerel_Sistemas\Allerel_SistemasGESTOR\" + Replace(Replace(DataGridView1.Rows(Nx).Cells(0).Value, ".gz", ""), ".pdf", "") + ".pdf"
                                     Dim arquivoOrigem11 As String = "C:\Allerel_Sistemas\UPDATE\" & DataGridView1.Rows(Nx).Cells(0).Value
-                                    If Descompar_arquiso_gz(arquivoOrigem11, arquivoDestino11) = False Then
+                                    If Descompactar_arquivo_gz(arquivoOrigem11, arquivoDestino11) = False Then
                                     End If
                                 End If
                                 pgbarDownload.Value += 1

@@ -29,7 +29,7 @@ Module Padroes_mensagens
         End Using
 
     End Function
-    Public Function _Pegunta(texto As String, Botao_Sim_Visivel As Boolean)
+    Public Function _Pergunta(texto As String, Botao_Sim_Visivel As Boolean)
 
         Using msg = New Mensgem
             msg.Text = "PERUNTA!"
@@ -49,7 +49,7 @@ End Module
 
 ' Message helpers of the wizard and of the backup list: they show their text through
 ' Padroes_mensagens, which uses the Mensgem dialog.
-Public Class Class1
+Public Class Mensagem_padrao
     Private ReadOnly texto As String
 
     Public Sub New(texto As String)
@@ -69,7 +69,7 @@ Public Class Class1
     End Sub
 End Class
 
-Public Class Class2
+Public Class Mensagem_aviso
     Private ReadOnly texto As String
 
     Public Sub New(texto As String)

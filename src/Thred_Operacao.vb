@@ -1,15 +1,15 @@
 Imports System.Threading
 
 Module Thred_Operacao
-    Friend ParaThred As Boolean = False
-    Friend ContinuarThred As Boolean
-    Public Function Para_e_Continuar_thred(legend As String)
+    Friend ParaThread As Boolean = False
+    Friend ContinuarThread As Boolean
+    Public Function Para_e_Continuar_thread(legend As String)
 
         Try
-            While ParaThred = True
+            While ParaThread = True
 
 
-                If ParaThred = False Then
+                If ParaThread = False Then
                     Exit While
                 End If
 
@@ -27,7 +27,7 @@ Module Thred_Operacao
             AguardeTherd.Close()
 
         Catch ex As Exception
-            ParaThred = False
+            ParaThread = False
 
         End Try
 
@@ -35,9 +35,9 @@ Module Thred_Operacao
     End Function
     ' 8 . inicializadores Ou seja, Não vai esperar o anterior ser finalizado
     Public Sub TelaEspera()
-        Dim Spool_Impresao As New Thread(AddressOf Para_e_Continuar_thred)
+        Dim Spool_Impresao As New Thread(AddressOf Para_e_Continuar_thread)
         Spool_Impresao.IsBackground = True
-        ParaThred = True
+        ParaThread = True
         Spool_Impresao.Start()
     End Sub
 End Module

@@ -26,7 +26,7 @@ Partial Public Class frmMain
             ' Forces an immediate repaint so the new caption shows even if the download does
             ' blocking work before its first await.
             lbl_legenda_operacao.Refresh()
-            Tipo_de_donwload = "nova atuaizacao"
+            Tipo_de_download = "nova atuaizacao"
             ' The method returns to the message loop here, and the rest of the update continues
             ' after the download task completes.
             Await Baixar_nova_atualizacao_vps()

@@ -37,7 +37,7 @@ Partial Public Class frmMain
         Dim destino As String = Caminho_pasta + "ARQUIVOS2021.zip"
         If File.Exists(destino) Then File.Delete(destino)
 
-        Tipo_de_donwload = "atualizar"
+        Tipo_de_download = "atualizar"
         Await Baixar_arquivos_nova_atualizacao_vps()
 
     End Function
@@ -120,7 +120,7 @@ Partial Public Class frmMain
 
             If lbl_percentagem.Text = "100%" Then
                 Dim frmInstalar As New Update.INSTALAR
-                frmInstalar.DONWLOAD_AUTOMATICO = True
+                frmInstalar.DOWNLOAD_AUTOMATICO = True
                 frmInstalar.InstalarServidor = False
                 frmInstalar.Destino_do_arquivo_de_update1 = destino
                 frmInstalar.ShowDialog()

@@ -14,7 +14,7 @@ Partial Public Class frmMain
             lbl_legenda_operacao.Text = "Verificando banco de conexões. aguarde!..."
             lbl_legenda_operacao.Refresh()
             Dim tem_uma_conexao As Boolean = False
-            If Testar_conexa_conecct() = False Then
+            If Testar_conexao_conect() = False Then
                 tem_uma_conexao = True
             End If
             lbl_legenda_operacao.Text = "Confirmando patas ...."
@@ -79,7 +79,7 @@ Partial Public Class frmMain
                 End Try
                 lbl_legenda_operacao.Text = "Baixando db_conexoes...Aguarde!"
                 lbl_legenda_operacao.Refresh()
-                Tipo_de_donwload = "bd_conexoes"
+                Tipo_de_download = "bd_conexoes"
                 Download_novo_arquivo_de_atualizacao()
             End If
             If File.Exists("C:\Allerel_Sistemas\Allerel_SistemasGESTOR\@banco.bak") Then
@@ -135,13 +135,13 @@ Partial Public Class frmMain
                 End Try
                 lbl_legenda_operacao.Text = "Baixando Data base..."
                 lbl_legenda_operacao.Refresh()
-                Tipo_de_donwload = "@banco.bak"
+                Tipo_de_download = "@banco.bak"
                 Download_novo_arquivo_de_atualizacao()
             End If
         Else
             lbl_legenda_operacao.Text = "Baixando Atualizações..."
             lbl_legenda_operacao.Refresh()
-            Tipo_de_donwload = "nova atuaizacao"
+            Tipo_de_download = "nova atuaizacao"
             Baixar_nova_atualizacao()
         End If
     End Sub
@@ -157,7 +157,7 @@ Partial Public Class frmMain
             MessageBox.Show("Erro no download: " & ex.Message)
         End Try
     End Function
-    Private Function Baixar_arquivo_do_banco_de_dado_de_conexoes()
+    Private Function Baixar_arquivo_do_banco_de_dados_de_conexoes()
         Try
             ' Definindo a URL para baixar o arquivo do banco de dados
             Dim urlBanco As String = "http://203.0.113.10/Atualizacoes_sistema/bd_conexoes.gz"
@@ -171,7 +171,7 @@ Partial Public Class frmMain
     Private Sub client_DownloadProgressChanged(sender As Object, e As DownloadProgressChangedEventArgs) Handles client.DownloadProgressChanged
         pgbarDownload.Value = e.ProgressPercentage
     End Sub
-    Function Descompar_arquiso_gz(arquivoOrigem As String, arquivoDestino As String)
+    Function Descompactar_arquivo_gz(arquivoOrigem As String, arquivoDestino As String)
         Try
             streamFonte = New FileStream(arquivoOrigem, FileMode.Open, FileAccess.Read)
             streamDestino = New FileStream(arquivoDestino, FileMode.Create, FileAccess.Write)
@@ -307,21 +307,21 @@ Partial Public Class frmMain
     Private Sub WebClient_DownloadFileCompleted(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs)
         Try
             If Download_Terminou Then
-                If Tipo_de_donwload = "nova atuaizacao" Then
+                If Tipo_de_download = "nova atuaizacao" Then
                     Dim port As New INSTALAR()
-                    port.DONWLOAD_AUTOMATICO = True
+                    port.DOWNLOAD_AUTOMATICO = True
                     port.InstalarServidor = False
                     port.NOVA_INSTALACAO = False
                     port.Destino_do_arquivo_de_update1 = Destino_do_arquivo_de_update
                     port.ShowDialog()
                 End If
-                If Tipo_de_donwload = "@banco.bak" Then
+                If Tipo_de_download = "@banco.bak" Then
                     Dim finalize As New FinalizarInstalacao()
                     finalize.Destino_do_arquivo_de_update1 = Destino_do_arquivo_de_update
                     finalize.Desativar_botoes()
                     finalize.ShowDialog()
                 End If
-                If Tipo_de_donwload = "@bd_conexoes.bak" Then
+                If Tipo_de_download = "@bd_conexoes.bak" Then
                     Dim finalize As New FinalizarInstalacao()
                     finalize.Destino_do_arquivo_de_update1 = Destino_do_arquivo_de_update
                     finalize.Desativar_botoes()
@@ -337,17 +337,17 @@ Partial Public Class frmMain
         Try
             Dim url As String = ""
             Dim destinationPath As String = ""
-            If Tipo_de_donwload = "nova atuaizacao" Then
+            If Tipo_de_download = "nova atuaizacao" Then
                 url = "https://www.update-server.example/GESOR_Updates/ARQUIVOS2021.zip"
                 ' Caminho de destino para o download do arquivo
                 destinationPath = Path.Combine(Path.GetTempPath(), "ARQUIVOS2021.zip")
             End If
-            If Tipo_de_donwload = "@banco.bak" Then
+            If Tipo_de_download = "@banco.bak" Then
                 url = "https://www.update-server.example/GESOR_Updates/@banco.bak"
                 ' Caminho de destino para o download do arquivo
                 destinationPath = Path.Combine(Path.GetTempPath(), "@banco.bak")
             End If
-            If Tipo_de_donwload = "@bd_conexoes.bak" Then
+            If Tipo_de_download = "@bd_conexoes.bak" Then
                 url = "https://www.update-server.example/GESOR_Updates/@bd_conexoes.bak"
                 ' Caminho de destino para o download do arquivo
                 destinationPath = Path.Combine(Path.GetTempPath(), "@bd_conexoes.bak")
@@ -426,10 +426,10 @@ Partial Public Class frmMain
             Dim userName = ftpUser
             Dim password = ftpPass
             Dim fpt = New WebClient()
-            Dim Credenciall = New System.Net.NetworkCredential(userName.ToString, password.ToString)
+            Dim Credencial = New System.Net.NetworkCredential(userName.ToString, password.ToString)
             Try
                 fpt.BaseAddress = urlDoArquivo.ToString
-                fpt.Credentials = Credenciall
+                fpt.Credentials = Credencial
 
             Catch ex As Exception
 

@@ -13,7 +13,7 @@ Imports System.Management
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    Public Property Completou_donload_arroba_banco As Boolean
+    Public Property Completou_download_arroba_banco As Boolean
     Public Property avancaraposterminal As Boolean
     Public Property BaixouTxtERP As Boolean
     Public Property _Atualizacao_Concluida As Boolean
@@ -34,7 +34,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Public Function CriarRegraFirewal(ByVal xAppPath As String, ByVal xRuleName As String) As Boolean
+    Public Function CriarRegraFirewall(ByVal xAppPath As String, ByVal xRuleName As String) As Boolean
         Try
             Dim fwMgr As Object = CreateObject("HNetCfg.FwMgr")
             ' pega perfil de segurança atual
@@ -128,7 +128,7 @@ Partial Public Class frmMain
 
 
         If (RESPOSTA = True) Then
-            CancelarDwonload()
+            CancelarDownload()
 
         End If
 
@@ -344,7 +344,7 @@ Partial Public Class frmMain
     Sub DefineTratamentoEventos()
         Try
 
-            AddHandler downloading.DownloadProgressChanged, New Net.DownloadProgressChangedEventHandler(AddressOf pegaDownloadEmProgresso_ataualizacao)
+            AddHandler downloading.DownloadProgressChanged, New Net.DownloadProgressChangedEventHandler(AddressOf pegaDownloadEmProgresso_atualizacao)
             AddHandler downloading.DownloadFileCompleted, New System.ComponentModel.AsyncCompletedEventHandler(AddressOf DownloadTerminou_atualizacao)
             AddHandler Microsoft.Win32.SystemEvents.TimerElapsed, New TimerElapsedEventHandler(AddressOf AtualizaDownload_atualizacao)
 
@@ -357,8 +357,8 @@ Partial Public Class frmMain
     Sub DefineTratamentoEventos_instalacao()
         Try
 
-            AddHandler downloading_2.DownloadProgressChanged, New Net.DownloadProgressChangedEventHandler(AddressOf pegaDownloadEmProgresso_Instalacao)
-            AddHandler downloading_2.DownloadFileCompleted, New System.ComponentModel.AsyncCompletedEventHandler(AddressOf DownloadTerminou_instacao)
+            AddHandler downloading_instalacao.DownloadProgressChanged, New Net.DownloadProgressChangedEventHandler(AddressOf pegaDownloadEmProgresso_Instalacao)
+            AddHandler downloading_instalacao.DownloadFileCompleted, New System.ComponentModel.AsyncCompletedEventHandler(AddressOf DownloadTerminou_instalacao)
             AddHandler Microsoft.Win32.SystemEvents.TimerElapsed, New TimerElapsedEventHandler(AddressOf AtualizaDownload_instalacao)
 
         Catch ex As Exception
@@ -397,20 +397,20 @@ Partial Public Class frmMain
 
 
             Dim frmInstalar As New INSTALAR
-            frmInstalar.DONWLOAD_AUTOMATICO = True
+            frmInstalar.DOWNLOAD_AUTOMATICO = True
             frmInstalar.InstalarServidor = False
             frmInstalar.ShowDialog()
 
         End If
     End Sub
 
-    Sub DownloadTerminou_instacao(sender As Object, e As ComponentModel.AsyncCompletedEventArgs)
+    Sub DownloadTerminou_instalacao(sender As Object, e As ComponentModel.AsyncCompletedEventArgs)
         If e.Cancelled OrElse e.Error IsNot Nothing Then
             If e.Error IsNot Nothing Then MsgBox("Erro ao Baixar Arquivos. Erro: " + e.Error.Message)
             Exit Sub
         End If
         Dim frmInstalar As New INSTALAR
-        frmInstalar.DONWLOAD_AUTOMATICO = True
+        frmInstalar.DOWNLOAD_AUTOMATICO = True
         frmInstalar.InstalarServidor = True
         frmInstalar.NOVA_INSTALACAO = True
         frmInstalar.ShowDialog()
@@ -435,7 +435,7 @@ Partial Public Class frmMain
 
 
     Private Sub Label4_Click(sender As Object, e As EventArgs) Handles Label4.Click
-        CancelarDwonload()
+        CancelarDownload()
         Me.Dispose()
     End Sub
 
@@ -451,14 +451,14 @@ Partial Public Class frmMain
 
             Dim temp_path = ""
 
-            If Tipo_de_donwload = "nova atuaizacao" Then
+            If Tipo_de_download = "nova atuaizacao" Then
                 temp_path = Path.Combine(Path.GetTempPath(), "ARQUIVOS2021.zip")
             End If
-            If Tipo_de_donwload = "@banco.bak" Then
+            If Tipo_de_download = "@banco.bak" Then
                 temp_path = Path.Combine(Path.GetTempPath(), "@banco.bak")
             End If
 
-            If Tipo_de_donwload = "@bd_conexoes.bak" Then
+            If Tipo_de_download = "@bd_conexoes.bak" Then
                 temp_path = Path.Combine(Path.GetTempPath(), "@bd_conexoes.bak")
             End If
 
@@ -487,7 +487,7 @@ Partial Public Class frmMain
         Return con
 
     End Function
-    Private Function Testar_conexa_conecct() As Boolean
+    Private Function Testar_conexao_conect() As Boolean
         Try
             Using conexao = GetConnection_Conect_sql()
                 conexao.Open()

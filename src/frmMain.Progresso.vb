@@ -134,7 +134,7 @@ Partial Public Class frmMain
         End Try
     End Function
 
-    Public Sub pegaDownloadEmProgresso_ataualizacao(ByVal sender As Object, ByVal e As System.Net.DownloadProgressChangedEventArgs)
+    Public Sub pegaDownloadEmProgresso_atualizacao(ByVal sender As Object, ByVal e As System.Net.DownloadProgressChangedEventArgs)
         Try
 
             ' ProgressPercentage runs 0–100, so the bar must have Maximum 100 here.
@@ -428,7 +428,7 @@ Partial Public Class frmMain
         BackgroundWorker1.CancelAsync()
         Dim frmInstalar As New Update.INSTALAR
         ' Instancia o formdo INstalar e chama colocando como paramwstro informaçoes como faze o download dos aquivos 
-        frmInstalar.DONWLOAD_AUTOMATICO = True
+        frmInstalar.DOWNLOAD_AUTOMATICO = True
         frmInstalar.InstalarServidor = True
         frmInstalar.NOVA_INSTALACAO = True
         frmInstalar.ShowDialog()
@@ -514,16 +514,16 @@ Partial Public Class frmMain
     Private Sub client_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles client.DownloadFileCompleted
 
 
-        If Tipo_de_donwload = "bd_conexoes" Then
-            Tipo_de_donwload = "banco"
+        If Tipo_de_download = "bd_conexoes" Then
+            Tipo_de_download = "banco"
             Baixar_arquivo_do_banco_de_dados()
         End If
 
         ' These are separate Ifs, not ElseIf. After the switch to "banco" above, this block runs
         ' in the same call, right after Baixar_arquivo_do_banco_de_dados is called.
-        If Tipo_de_donwload = "banco" Then
+        If Tipo_de_download = "banco" Then
             'Desconpacta o Arquivo
-            If Descompar_arquiso_gz("C:\Allerel_Sistemas\Allerel_SistemasGESTOR\banco.gz", "C:\Allerel_Sistemas\Allerel_SistemasGESTOR\@banco.bak") = True Then
+            If Descompactar_arquivo_gz("C:\Allerel_Sistemas\Allerel_SistemasGESTOR\banco.gz", "C:\Allerel_Sistemas\Allerel_SistemasGESTOR\@banco.bak") = True Then
                 ' The finishing screen opens only when the decompression reports True and the .bak
                 ' file exists.
                 If File.Exists("C:\Allerel_Sistemas\Allerel_SistemasGESTOR\@banco.bak") Then
@@ -533,10 +533,10 @@ Partial Public Class frmMain
                 End If
             End If
         End If
-        If Tipo_de_donwload = "atualizar" Then
+        If Tipo_de_download = "atualizar" Then
             Dim frmInstalar As New Update.INSTALAR
             ' Instancia o formdo INstalar e chama colocando como paramwstro informaçoes como faze o download dos aquivos 
-            frmInstalar.DONWLOAD_AUTOMATICO = True
+            frmInstalar.DOWNLOAD_AUTOMATICO = True
             frmInstalar.InstalarServidor = False
 
             ' Path.Combine with one argument returns it unchanged. GetTempPath ends with a

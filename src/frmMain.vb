@@ -57,7 +57,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' The port is kept as text and must be converted before it is used as a number.
     ''' </summary>
-    Dim ServerName_ftp, Username_ftp, Password_ftp, FtpPort_ftp, Tipo_de_donwload As String
+    Dim ServerName_ftp, Username_ftp, Password_ftp, FtpPort_ftp, Tipo_de_download As String
     Dim Destino_do_arquivo_de_update As String
     ''' <summary>
     ''' These entries are plain strings, not control references, so renaming a matching control is

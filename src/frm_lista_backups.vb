@@ -212,8 +212,8 @@ Public Class frm_lista_backups
                 End If
             End Using
         Catch ex As Exception
-            Dim messagensd = New Class2("Erro ao listar os backups" & ex.Message)
-            messagensd.ShowMessageBox()
+            Dim mensagem = New Mensagem_aviso("Erro ao listar os backups" & ex.Message)
+            mensagem.ShowMessageBox()
         End Try
 
     End Function
@@ -264,21 +264,21 @@ Public Class frm_lista_backups
             Legenda_operacao = "Iniciando restauração ..."
 
             Dim usuario As String = Environment.UserName
-            Dim local_dos_arquvios_mdf As String = ""
+            Dim local_dos_arquivos_mdf As String = ""
 
             If Funcoes.Versao_do_banco_de_dados = "2019" Then
-                local_dos_arquvios_mdf = "C:\Program Files\Microsoft SQL Server\MSSQL15.SQLEXPRESS\MSSQL\DATA"
+                local_dos_arquivos_mdf = "C:\Program Files\Microsoft SQL Server\MSSQL15.SQLEXPRESS\MSSQL\DATA"
             End If
             If Funcoes.Versao_do_banco_de_dados = "2022" Then
-                local_dos_arquvios_mdf = "C:\Program Files\Microsoft SQL Server\MSSQL16.SQLEXPRESS\MSSQL\DATA"
+                local_dos_arquivos_mdf = "C:\Program Files\Microsoft SQL Server\MSSQL16.SQLEXPRESS\MSSQL\DATA"
             End If
             If Funcoes.Versao_do_banco_de_dados = "2025" Then
-                local_dos_arquvios_mdf = "C:\Program Files\Microsoft SQL Server\MSSQL17.SQLEXPRESS\MSSQL\DATA"
+                local_dos_arquivos_mdf = "C:\Program Files\Microsoft SQL Server\MSSQL17.SQLEXPRESS\MSSQL\DATA"
             End If
 
             Dim local_gera_backup As String = ""
-            local_gera_backup = local_dos_arquvios_mdf & "\Restori.bak"
-            Dim pasta_virtual_dos_arquivos_mdf As String = local_dos_arquvios_mdf
+            local_gera_backup = local_dos_arquivos_mdf & "\Restori.bak"
+            Dim pasta_virtual_dos_arquivos_mdf As String = local_dos_arquivos_mdf
 
             IO.File.Delete(local_gera_backup)
             Dim Arquivos_bak() As String
@@ -341,7 +341,7 @@ Public Class frm_lista_backups
             Return True
 
         Catch ex As Exception
-            Dim mensagem = New Class2("Erro ao tentar restaurar o banco de dados" & ex.Message)
+            Dim mensagem = New Mensagem_aviso("Erro ao tentar restaurar o banco de dados" & ex.Message)
             mensagem.ShowMessageBox()
         End Try
     End Function
@@ -351,19 +351,19 @@ Public Class frm_lista_backups
         'ex: "Administrador_21022018_0949.gz" ou "master_21022018_0949.bak"
 
         Dim usuario As String = Environment.UserName
-        Dim local_dos_arquvios_mdf As String = ""
+        Dim local_dos_arquivos_mdf As String = ""
         If Funcoes.Versao_do_banco_de_dados = "2019" Then
-            local_dos_arquvios_mdf = "C:\Program Files\Microsoft SQL Server\MSSQL15.SQLEXPRESS\MSSQL\DATA"
+            local_dos_arquivos_mdf = "C:\Program Files\Microsoft SQL Server\MSSQL15.SQLEXPRESS\MSSQL\DATA"
         End If
         If Funcoes.Versao_do_banco_de_dados = "2022" Then
-            local_dos_arquvios_mdf = "C:\Program Files\Microsoft SQL Server\MSSQL16.SQLEXPRESS\MSSQL\DATA"
+            local_dos_arquivos_mdf = "C:\Program Files\Microsoft SQL Server\MSSQL16.SQLEXPRESS\MSSQL\DATA"
         End If
         If Funcoes.Versao_do_banco_de_dados = "2025" Then
-            local_dos_arquvios_mdf = "C:\Program Files\Microsoft SQL Server\MSSQL17.SQLEXPRESS\MSSQL\DATA"
+            local_dos_arquivos_mdf = "C:\Program Files\Microsoft SQL Server\MSSQL17.SQLEXPRESS\MSSQL\DATA"
         End If
         'Pasta onde o banco de dados virtual esta localizacaga
         Dim local_gera_backup As String = ""
-        local_gera_backup = local_dos_arquvios_mdf & "\Restori.bak"
+        local_gera_backup = local_dos_arquivos_mdf & "\Restori.bak"
 
 
         Try
@@ -374,7 +374,7 @@ Public Class frm_lista_backups
             End If
         Catch ex As Exception
             Legenda_operacao = "Não foi possível Restaurar(!) ..."
-            Dim mensagem = New Class2("Erro ao tentar restaurar o banco de dados" & ex.Message)
+            Dim mensagem = New Mensagem_aviso("Erro ao tentar restaurar o banco de dados" & ex.Message)
             mensagem.ShowMessageBox()
         End Try
 
@@ -401,7 +401,7 @@ Public Class frm_lista_backups
             src.Close()
             decomp.Close()
             des.Close()
-            Dim mensagem = New Class2("Erro ao tentar descompactar o arquivo" & ex.Message)
+            Dim mensagem = New Mensagem_aviso("Erro ao tentar descompactar o arquivo" & ex.Message)
             mensagem.ShowMessageBox()
         End Try
 
@@ -472,7 +472,7 @@ Public Class frm_lista_backups
             End Using
             Legenda_operacao = "Restaurado com Sucesso!..."
             Operacao_concluida = True
-            Dim mens = New Class1("Sistema Restaurado com sucesso!")
+            Dim mens = New Mensagem_padrao("Sistema Restaurado com sucesso!")
             mens.ShowMessageBox_sucesso()
             Me.Button3.Visible = True
             Me.Operacao_concluida1 = True
@@ -482,7 +482,7 @@ Public Class frm_lista_backups
             Legenda_operacao = "Não foi possível Restaurar(!) ..."
             lbl_legenda_mostrar.Text = "Reininciando serviços...."
             lbl_legenda_mostrar.Refresh()
-            se_faz_mais_uma_temntativa()
+            se_faz_mais_uma_tentativa()
             'outra tentativa 2
             RestaurarDatabase = Tentativa_outro_modo(nome_fisico)
 
@@ -538,7 +538,7 @@ Public Class frm_lista_backups
         End Try
 
     End Function
-    Private Function se_faz_mais_uma_temntativa()
+    Private Function se_faz_mais_uma_tentativa()
         Try
             lbl_legenda_mostrar.Text = "Parando Instância sqlserver..."
             lbl_legenda_mostrar.Refresh()
@@ -596,18 +596,18 @@ Public Class frm_lista_backups
             End Using
             Legenda_operacao = "Restaurado com Sucesso!..."
             Operacao_concluida = True
-            Dim mens = New Class1("Sistema Restaurado com sucesso!")
+            Dim mens = New Mensagem_padrao("Sistema Restaurado com sucesso!")
             mens.ShowMessageBox_sucesso()
             Me.Button3.Visible = True
             Button3.BringToFront()
 
         Catch ex As Exception
-            Tentativa_outro_modo = Restauar_baseando_se_em_dados_logicos(nome_do_banco_de_dados)
+            Tentativa_outro_modo = Restaurar_baseando_se_em_dados_logicos(nome_do_banco_de_dados)
         Finally
             sqlcon_master.Close()
         End Try
     End Function
-    Private Function Restauar_baseando_se_em_dados_logicos(ByVal nome_do_banco_de_dados As String) As Boolean
+    Private Function Restaurar_baseando_se_em_dados_logicos(ByVal nome_do_banco_de_dados As String) As Boolean
 
         Dim local_backup_virtual = ""
         Legenda_operacao = "Restaurando dados {KEEP_REPLICATION; DADOS LÓGICOS ; WITH  FILE = 1 NOUNLOAD STATS = 5}..."
@@ -661,13 +661,13 @@ Public Class frm_lista_backups
             End Using
             Legenda_operacao = "Restaurado com Sucesso!..."
             Operacao_concluida = True
-            Dim mens = New Class1("Sistema Restaurado com sucesso!")
+            Dim mens = New Mensagem_padrao("Sistema Restaurado com sucesso!")
             mens.ShowMessageBox_sucesso()
             Me.Button3.Visible = True
             Me.Operacao_concluida1 = True
 
         Catch ex As Exception
-            Dim mensagem2 = New Class2("Erro: Erro ao gravar conexão do banco de dados " & ex.Message)
+            Dim mensagem2 = New Mensagem_aviso("Erro: Erro ao gravar conexão do banco de dados " & ex.Message)
             mensagem2.ShowMessageBox()
         Finally
             sqlcon_master.Close()
@@ -683,12 +683,12 @@ Public Class frm_lista_backups
             Return New SqlConnection(conn_db)
         Catch ex As Exception
 
-            Dim mensagem2 = New Class2("Erro ao tentar conectar ao banco de dado master" & ex.Message)
+            Dim mensagem2 = New Mensagem_aviso("Erro ao tentar conectar ao banco de dado master" & ex.Message)
             mensagem2.ShowMessageBox()
         End Try
 
     End Function
-    Public Function Restaurar_banco_dedados_fullbackup(ByVal banco_de_dados As String)
+    Public Function Restaurar_banco_de_dados_fullbackup(ByVal banco_de_dados As String)
         Dim usuario As String = Environment.UserName
 
         Dim restore_query As String = "RESTORE DATABASE AdventureWorks2012  " & vbCrLf &

@@ -35,7 +35,7 @@ Public Class InicioTests
     <Fact>
     Public Sub Mensagem_Sim_responde_verdadeiro_e_o_outro_botao_falso()
         For Each sim In {True, False}
-            Dim d = Dialogos.Rodar(Sub(x) _Pegunta("Deseja continuar?", True), Function(texto) sim)
+            Dim d = Dialogos.Rodar(Sub(x) _Pergunta("Deseja continuar?", True), Function(texto) sim)
             Assert.Equal(sim, Funcoes.RESPOSTA)
             Assert.Equal("Deseja continuar?", d.Textos.Single())
         Next
