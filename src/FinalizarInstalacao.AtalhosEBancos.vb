@@ -12,7 +12,7 @@ Partial Public Class FinalizarInstalacao
 
     Public Shared Sub CriarAtalho_ERP(destination As String)
         Dim shell As New WshShell()
-        Dim icoPath As String = Path.Combine(DirectCast(shell.SpecialFolders.Item(CObj(destination)), String), "Allerel_SistemasGESTOR.lnk")
+        Dim icoPath As String = Path.Combine(DirectCast(shell.SpecialFolders.Item(destination), String), "Allerel_SistemasGESTOR.lnk")
         Dim shortcut As IWshShortcut = CType(shell.CreateShortcut(icoPath), IWshShortcut)
         ' The second argument is rooted, so Path.Combine returns it unchanged and the System
         ' folder has no effect on the target.
@@ -28,7 +28,7 @@ Partial Public Class FinalizarInstalacao
 
     Public Shared Sub CriarAtalho_NFCE(destination As String)
         Dim shell As New WshShell()
-        Dim icoPath As String = Path.Combine(DirectCast(shell.SpecialFolders.Item(CObj(destination)), String), "Allerel_SistemasGESTOR_NFCE.lnk")
+        Dim icoPath As String = Path.Combine(DirectCast(shell.SpecialFolders.Item(destination), String), "Allerel_SistemasGESTOR_NFCE.lnk")
         Dim shortcut As IWshShortcut = CType(shell.CreateShortcut(icoPath), IWshShortcut)
         shortcut.TargetPath = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.System), "C:\Allerel_Sistemas\Allerel_SistemasGESTOR\Allerel_SistemasGESTOR_NFCE.exe")
         shortcut.WorkingDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -40,7 +40,7 @@ Partial Public Class FinalizarInstalacao
 
     Public Shared Sub CriarAtalho_PDF_NF(destination As String)
         Dim shell As New WshShell()
-        Dim icoPath As String = Path.Combine(DirectCast(shell.SpecialFolders.Item(CObj(destination)), String), "Allerel_SistemasGESTOR_DAV.lnk")
+        Dim icoPath As String = Path.Combine(DirectCast(shell.SpecialFolders.Item(destination), String), "Allerel_SistemasGESTOR_DAV.lnk")
         Dim shortcut As IWshShortcut = CType(shell.CreateShortcut(icoPath), IWshShortcut)
         shortcut.TargetPath = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.System), "C:\Allerel_Sistemas\Allerel_SistemasGESTOR\Allerel_SistemasGESTOR_DAV.exe")
         shortcut.WorkingDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)

@@ -9,10 +9,9 @@ Partial Public Class FinalizarInstalacao
                                                           ByVal Versao_tipo_windows32bits As String,
                                                           ByVal Versao_sqlserver2014 As Boolean,
                                                           ByVal Versao_sqlserver2019 As Boolean) As Boolean
-        Dim enruto As String = banco_de_dados
         ' The "_" prefix is always added, and "]" is doubled so the name stays inside the
         ' brackets, e.g. "Loja]1" becomes [_Loja]]1].
-        Dim nome_do_banco As String = ("_" + enruto).Replace("]", "]]")
+        Dim nome_do_banco As String = ("_" + banco_de_dados).Replace("]", "]]")
         Dim DB_RESTORE As String = ""
 
         ' SINGLE_USER WITH ROLLBACK IMMEDIATE ends other sessions, because RESTORE with REPLACE

@@ -208,7 +208,7 @@ Partial Public Class frmMain
                 If velocidadeDownload >= 1 Then
                     tempoRestanteMedia = tempoDecorrido.TotalSeconds / BytesAtuais
 
-                    tempoRestante = TimeSpan.FromSeconds(CType((tempoRestanteMedia * (tamanhoDownload - BytesAtuais)), Double))
+                    tempoRestante = TimeSpan.FromSeconds(tempoRestanteMedia * (tamanhoDownload - BytesAtuais))
 
                     MetroLabel9.Text = String.Format("{0:00}:{1:00}:{2:00}", Math.Floor(tempoRestante.TotalHours), tempoRestante.Minutes, tempoRestante.Seconds)
 
@@ -285,7 +285,7 @@ Partial Public Class frmMain
                 If velocidadeDownload >= 1 Then
                     tempoRestanteMedia = tempoDecorrido.TotalSeconds / BytesAtuais
 
-                    tempoRestante = TimeSpan.FromSeconds(CType((tempoRestanteMedia * (tamanhoDownload - BytesAtuais)), Double))
+                    tempoRestante = TimeSpan.FromSeconds(tempoRestanteMedia * (tamanhoDownload - BytesAtuais))
 
                     MetroLabel9.Text = String.Format("{0:00}:{1:00}:{2:00}", Math.Floor(tempoRestante.TotalHours), tempoRestante.Minutes, tempoRestante.Seconds)
 
@@ -349,7 +349,7 @@ Partial Public Class frmMain
             If velocidadeDownload >= 1 Then
                 tempoRestanteMedia = tempoDecorrido.TotalSeconds / BytesAtuais
 
-                tempoRestante = TimeSpan.FromSeconds(CType((tempoRestanteMedia * (tamanhoDownload - BytesAtuais)), Double))
+                tempoRestante = TimeSpan.FromSeconds(tempoRestanteMedia * (tamanhoDownload - BytesAtuais))
 
                 MetroLabel9.Text = String.Format("{0:00}:{1:00}:{2:00}", Math.Floor(tempoRestante.TotalHours), tempoRestante.Minutes, tempoRestante.Seconds)
 
@@ -392,7 +392,7 @@ Partial Public Class frmMain
             If velocidadeDownload >= 1 Then
                 tempoRestanteMedia = tempoDecorrido.TotalSeconds / BytesAtuais
 
-                tempoRestante = TimeSpan.FromSeconds(CType((tempoRestanteMedia * (tamanhoDownload - BytesAtuais)), Double))
+                tempoRestante = TimeSpan.FromSeconds(tempoRestanteMedia * (tamanhoDownload - BytesAtuais))
 
                 MetroLabel9.Text = String.Format("{0:00}:{1:00}:{2:00}", Math.Floor(tempoRestante.TotalHours), tempoRestante.Minutes, tempoRestante.Seconds)
 
