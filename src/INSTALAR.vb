@@ -472,10 +472,8 @@ Public Class INSTALAR
     End Sub
     Sub ExecutaUpdAtualizado()
 
-        Dim teste As Boolean = MatarProcessosF()
-        If teste = True Then
-            Dim JFP As Boolean = MatarProcessosF()
-            If JFP = True Then
+        If MatarProcessosF() = True Then
+            If MatarProcessosF() = True Then
                 Dim arquivoDestino As String = "C:\Allerel_Sistemas\Allerel_SistemasGESTOR\" + Replace(Replace("Update.exe.gz", ".gz", ""), ".exe", "") + ".exe"
                 Dim arquivoOrigem As String = "C:\Allerel_Sistemas\Atualizador\Update.exe.gz"
                 If Descompactar_arquivo_gz(arquivoOrigem, arquivoDestino) = False Then
@@ -603,16 +601,12 @@ Public Class INSTALAR
         Confirmar_ou_criarPasta("C:\Allerel_Sistemas\Allerel_SistemasGESTOR\Pub")
         Confirmar_ou_criarPasta("C:\Allerel_Sistemas\Allerel_SistemasGESTOR\Relatorios")
         Confirmar_ou_criarPasta("C:\Allerel_Sistemas\UPDATE")
-        Dim JFP As Boolean = MatarProcessosF()
-        If JFP = True Then
+        If MatarProcessosF() = True Then
 
-            Dim x As Boolean
             If NOVA_INSTALACAO = False Then
-                x = InstalarSubstituindo("C:\Allerel_Sistemas\UPDATE", Destino_do_arquivo_de_update)
-                If x = True Then
+                If InstalarSubstituindo("C:\Allerel_Sistemas\UPDATE", Destino_do_arquivo_de_update) = True Then
 
-                    Dim teste123 As Boolean = PrepararArquivos()
-                    If teste123 = True Then
+                    If PrepararArquivos() = True Then
 
                         Try
 
