@@ -368,12 +368,17 @@ Partial Public Class frmMain
     End Sub
 
 
+    ''' <summary>
+    ''' A cancelled or failed download leaves a partial or missing file: nothing goes on from it.
+    ''' A failure shows its error.
+    ''' </summary>
+    Private Function Download_interrompido(e As ComponentModel.AsyncCompletedEventArgs) As Boolean
+        If e.Error IsNot Nothing Then MsgBox("Erro ao Baixar Arquivos. Erro: " + e.Error.Message)
+        Return e.Cancelled OrElse e.Error IsNot Nothing
+    End Function
+
     Sub DownloadTerminou_atualizacao(sender As Object, e As ComponentModel.AsyncCompletedEventArgs)
-        ' A cancelled or failed download leaves a partial or missing file: nothing goes on from it.
-        If e.Cancelled OrElse e.Error IsNot Nothing Then
-            If e.Error IsNot Nothing Then MsgBox("Erro ao Baixar Arquivos. Erro: " + e.Error.Message)
-            Exit Sub
-        End If
+        If Download_interrompido(e) Then Exit Sub
 
         If Me.Nova_Instalacao = True Then
 
@@ -405,10 +410,7 @@ Partial Public Class frmMain
     End Sub
 
     Sub DownloadTerminou_instalacao(sender As Object, e As ComponentModel.AsyncCompletedEventArgs)
-        If e.Cancelled OrElse e.Error IsNot Nothing Then
-            If e.Error IsNot Nothing Then MsgBox("Erro ao Baixar Arquivos. Erro: " + e.Error.Message)
-            Exit Sub
-        End If
+        If Download_interrompido(e) Then Exit Sub
         Dim frmInstalar As New INSTALAR
         frmInstalar.DOWNLOAD_AUTOMATICO = True
         frmInstalar.InstalarServidor = True
